@@ -529,6 +529,7 @@ ReloadCymeVel:
             GetList()
             Button5_Click(sender, Nothing)
             Application.Exit()
+            Exit Sub
         End If
 
         Me.Hide()

@@ -58,7 +58,11 @@ Partial Public Class PM_Main
         bs = New BindingSource
 
         bs.DataSource = CustomDS_Values.Tables(0)
+        ' Mono's grid fails to size its columns by their cells while binding adds them, so they
+        ' are sized once the binding is done.
+        ProfileEditor_DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         ProfileEditor_DataGridView1.DataSource = bs
+        ProfileEditor_DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
         ' Columns are hidden and labelled by position. The XML column order must therefore keep
         ' the name and the three editable values at indices 0, 3, 5 and 7.
@@ -98,11 +102,11 @@ Partial Public Class PM_Main
 
         ' Rows whose cells 3, 5 and 7 are all DBNull are dropped, whether or not cell 0 has a
         ' value, because the two conditions below differ only in c1.
-        For Each row As DataGridViewRow In ProfileEditor_DataGridView1.Rows
-            Dim c1 As String = Convert.IsDBNull(row.Cells(0).Value)
-            Dim c2 As String = Convert.IsDBNull(row.Cells(3).Value)
-            Dim c3 As String = Convert.IsDBNull(row.Cells(5).Value)
-            Dim c4 As String = Convert.IsDBNull(row.Cells(7).Value)
+        For Each row As DataGridViewRow In ProfileEditor_DataGridView1.Rows.Cast(Of DataGridViewRow).ToList()
+            Dim c1 As Boolean = Convert.IsDBNull(row.Cells(0).Value)
+            Dim c2 As Boolean = Convert.IsDBNull(row.Cells(3).Value)
+            Dim c3 As Boolean = Convert.IsDBNull(row.Cells(5).Value)
+            Dim c4 As Boolean = Convert.IsDBNull(row.Cells(7).Value)
 
             If c1 And c2 And c3 And c4 Then
                 Try
@@ -160,6 +164,145 @@ Partial Public Class PM_Main
         Catch ex As Exception
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Converts every listed image into the output folder (or over the originals with CheckBox2),
+    ''' skipping the excluded ones, while the Processing window shows the progress and counts.
+    ''' </summary>
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        CancelProcessing = 0
+        hrs = 0 : mins = 0 : secs = 0
+        ' The e-mail and FTP windows send what this run writes.
+        FileListArrayToNewPath = Nothing
+        FileListArrayToNewPathInt = 0
+        RemoveDuplicates(FileListArray)
+        If FileListArray Is Nothing Then Exit Sub
+        If TextBox2.Text = "" And CheckBox2.Checked = False Then
+            If cmdline_SupressMsgs = 0 Then MsgBox(Form1_msg1, MsgBoxStyle.Exclamation, MsgBoxTitle)
+            Exit Sub
+        End If
+
+        Dim success As Integer = 0
+        Dim skipped As Integer = 0
+        Dim inroot As String = QualifyPath(TextBox1.Text)
+        Previous_Panel1.Enabled = False
+        Processing.Label23.Text = "0"
+        Processing.Label33.Text = "0"
+        Processing.ProgressBar1.Maximum = FileListArray.Length
+        Processing.ProgressBar1.Value = 0
+        Processing.Button11.Visible = True
+        Processing.Show()
+        RunInBackground()
+
+        For Each filename As String In FileListArray
+            If CancelProcessing = 1 Then Exit For
+            Application.DoEvents()
+            fileDetail = New FileInfo(filename)
+            img = Nothing
+            ImgSkipCnt = 0 : ImgSkipConvert = 0 : FileDoesNotExist = 0 : ImgMemErr = 0 : IsWMF = 0
+
+            If (ExImgFileSize = 1 AndAlso ReturnFileSize() < Val(TextBox10.Text)) Or
+               (ExFileDateTime = 1 AndAlso GetFileModifiedDate(filename) < DateTimePicker1.Value) Then
+                skipped += 1
+                GoTo NextFile
+            End If
+
+            ' Inputs FreeImage reads, and WMF, are written in the format chosen on the Formats tab.
+            Dim ext As String = UCase(Path.GetExtension(filename))
+            Dim outext As String = Path.GetExtension(filename)
+            Dim byFreeImage As Boolean = Array.Exists(ReadUsingFreeImageLibrary, Function(t) UCase(t) = ext)
+            Dim fif As FreeImageAPI.FREE_IMAGE_FORMAT = FreeImageAPI.FREE_IMAGE_FORMAT.FIF_RAW
+            Select Case ext
+                Case ".TGA", ".TARGA"
+                    fif = FreeImageAPI.FREE_IMAGE_FORMAT.FIF_TARGA : outext = "." & My.Settings.Output_TARGA
+                Case ".DDS"
+                    fif = FreeImageAPI.FREE_IMAGE_FORMAT.FIF_DDS : outext = "." & My.Settings.Output_DDS
+                Case ".PCX"
+                    fif = FreeImageAPI.FREE_IMAGE_FORMAT.FIF_PCX : outext = "." & My.Settings.Output_PCX
+                Case ".PSD"
+                    fif = FreeImageAPI.FREE_IMAGE_FORMAT.FIF_PSD : outext = "." & My.Settings.Output_PSD
+                Case ".WBMP"
+                    fif = FreeImageAPI.FREE_IMAGE_FORMAT.FIF_WBMP : outext = "." & My.Settings.Output_WBMP
+                Case ".WMF"
+                    outext = "." & My.Settings.Output_WMF
+                Case Else
+                    If byFreeImage Then outext = "." & My.Settings.Output_RAW
+            End Select
+            If SetFormatForAll = 1 Then
+                SetImgFormat("." & ComboBox2.SelectedItem.ToString)
+            Else
+                SetImgFormat(outext)
+            End If
+
+            If byFreeImage Then
+                If fif = FreeImageAPI.FREE_IMAGE_FORMAT.FIF_RAW Then
+                    dib = FreeImageAPI.FreeImage.Load(fif, filename, FreeImageAPI.FREE_IMAGE_LOAD_FLAGS.RAW_DISPLAY)
+                Else
+                    dib = FreeImageAPI.FreeImage.Load(fif, filename, FreeImageAPI.FREE_IMAGE_LOAD_FLAGS.DEFAULT)
+                End If
+                img = FreeImageAPI.FreeImage.GetBitmap(dib)
+                FreeImageAPI.FreeImage.Unload(dib)
+            Else
+                FromFile(filename)
+            End If
+            If img Is Nothing Or FileDoesNotExist = 1 Or ImgMemErr = 1 Then
+                WriteToErrorLog(filename, Form1_err1)
+                skipped += 1
+                GoTo NextFile
+            End If
+
+            If ExImgSize = 1 AndAlso (img.Width < Val(TextBox3.Text) Or img.Height < Val(TextBox4.Text)) Then
+                skipped += 1
+                GoTo NextFile
+            End If
+
+            Rescale(scalefactor)
+            If ImgSkipConvert = 1 Then
+                WriteToErrorLog(filename, Form1_err3)
+                skipped += 1
+                GoTo NextFile
+            End If
+
+            ' The output keeps the file's folder below the input folder.
+            Dim outpath As String
+            If CheckBox2.Checked = True Then
+                outpath = GetFolderPath(filename)
+            Else
+                Dim subdir As String = GetFolderPath(filename).Substring(inroot.Length)
+                CopyDirStructure(TextBox2.Text, subdir)
+                outpath = QualifyPath(TextBox2.Text) & subdir
+            End If
+            outpath = outpath & Path.GetFileNameWithoutExtension(filename) & outext
+            ToFile(outpath)
+            If SetFormatForAll = 1 Then
+                outpath = GetFolderPath(outpath) & Path.GetFileNameWithoutExtension(outpath) & "." & LCase(ComboBox2.SelectedItem.ToString)
+            End If
+
+            If SimulationMode = 1 Then
+                success += 1
+            ElseIf File.Exists(outpath) Then
+                File.SetCreationTime(outpath, fileDetail.CreationTime)
+                File.SetLastWriteTime(outpath, fileDetail.LastWriteTime)
+                File.SetLastAccessTime(outpath, fileDetail.LastAccessTime)
+                success += 1
+            Else
+                skipped += 1
+            End If
+NextFile:
+            Processing.Label23.Text = success
+            Processing.Label33.Text = skipped
+            Processing.ProgressBar1.PerformStep()
+        Next
+
+        StopInBackground()
+        Processing.Button11.Visible = False
+        Processing.Button1.Visible = True
+        Processing.Button2.Visible = True
+        Processing.Button3.Visible = True
+        Processing.Button8.Visible = True
+        Processing.Label1.Text = Form1_msg2
+        Processing.Label1.Visible = True
     End Sub
 
 #End Region

@@ -20,13 +20,6 @@ Partial Public Class PM_Main
     ' Holds all of the files into an array, might as well control all cases for file listing
 
 
-    ' Custom CreateDirectory Function
-    <DllImport("kernel32.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function CreateDirectory(
-       ByVal lpPathName As String,
-       ByRef lpSecurityAttributes As SECURITY_ATTRIBUTES
-    ) As Boolean
-    End Function
 
 
     Private Sub ProfileEditor_DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ProfileEditor_DataGridView1.CellEndEdit

@@ -1,0 +1,76 @@
+Imports System.Drawing.Imaging
+
+' What the tests share: fresh settings and forms for each test, a folder of its own, images made
+' by the test, and answers to the message boxes the program shows.
+Public MustInherit Class AppTest
+    Implements IDisposable
+
+    Protected ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "cymevel-" & Guid.NewGuid().ToString("N"))
+    ' The texts of the message boxes answered by Answering.
+    Protected ReadOnly Messages As New List(Of String)
+
+    Protected Sub New()
+        Directory.CreateDirectory(Root)
+        CymeVel.My.MySettings.Default.Reset()
+        File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "CymeVel", "CustomProfiles.xml"))
+    End Sub
+
+    ' Opens the main window as the program does: through its default instance.
+    Protected Function StartMain() As CymeVel.PM_Main
+        Dim main As CymeVel.PM_Main = CymeVel.My.MyProject.Forms.PM_Main
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ' Writes a w x h image filled with one colour, in the format its extension names.
+    Protected Function MakeImage(relativePath As String, w As Integer, h As Integer, colour As Color) As String
+        Dim file As String = Path.Combine(Root, relativePath)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Using b As New Bitmap(w, h)
+            Using g As Graphics = Graphics.FromImage(b)
+                g.Clear(colour)
+            End Using
+            Select Case LCase(Path.GetExtension(file))
+                Case ".png" : b.Save(file, ImageFormat.Png)
+                Case ".bmp" : b.Save(file, ImageFormat.Bmp)
+                Case Else : b.Save(file, ImageFormat.Jpeg)
+            End Select
+        End Using
+        Return file
+    End Function
+
+    ' Runs body while a timer closes each message box the program shows, keeping its text.
+    Protected Sub Answering(body As Action, Optional answer As DialogResult = DialogResult.OK)
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.GetType().Name = "MessageBoxForm" Then
+                                           Messages.Add(MessageText(f))
+                                           f.DialogResult = answer
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            body()
+        End Using
+    End Sub
+
+    Private Shared Function MessageText(box As Form) As String
+        For Each field As Reflection.FieldInfo In box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If field.FieldType Is GetType(String) AndAlso field.Name.Contains("text") Then Return CStr(field.GetValue(box))
+        Next
+        Return box.Text
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CymeVel.My.MyProject.Forms.PM_Main = Nothing
+        CymeVel.My.MyProject.Forms.Processing = Nothing
+        CymeVel.My.MyProject.Forms.QuickConvert = Nothing
+        Try
+            Directory.Delete(Root, True)
+        Catch
+        End Try
+    End Sub
+End Class

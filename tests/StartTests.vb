@@ -1,0 +1,83 @@
+' Jobs 1, 2, 5 and 6: the start, the tabs, the resize profiles and the profile editor.
+Public Class StartTests
+    Inherits AppTest
+
+    <Fact>
+    Public Sub StartOpensTheConvertTabWithUkTextsAndProfiles()
+        Dim main As CymeVel.PM_Main = StartMain()
+        Assert.True(main.Visible)
+        Assert.True(main.Panel1.Visible)
+        Assert.False(main.Panel5.Visible)
+        Assert.Equal("Resize", main.ButtonTab1.Text)
+        Assert.Equal("Convert", main.Button5.Text)
+        Assert.Equal("UK", main.ComboBox4.SelectedItem)
+        Assert.Equal(19, main.ComboBox4.Items.Count)
+        Assert.Equal("No resize", main.ComboBox3.Items(0))
+        Assert.Contains("(*) Web :: 800x600", main.ComboBox3.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub TabsSwitchPanels()
+        Dim main As CymeVel.PM_Main = StartMain()
+        main.ButtonTab2.PerformClick()
+        Assert.True(main.Panel2.Visible)
+        Assert.False(main.Panel1.Visible)
+        main.ButtonTab3.PerformClick()
+        Assert.True(main.Panel3.Visible)
+        Assert.Equal("PNG", main.Formats_ComboBox4.Text)
+        main.ButtonTab1.PerformClick()
+        Assert.True(main.Panel1.Visible)
+        Assert.False(main.Panel3.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ProfileChoiceSetsResizeModeAndFields()
+        Dim main As CymeVel.PM_Main = StartMain()
+        main.ComboBox3.SelectedItem = "(*) Web :: 800x600"
+        Assert.Equal(1, main.ResizeByPixels)
+        Assert.Equal("800", main.TextBox5.Text)
+        Assert.Equal("600", main.TextBox6.Text)
+
+        main.ComboBox3.SelectedItem = "(*) Quarter size :: 25%"
+        Assert.Equal(1, main.ResizeByPercentage)
+        Assert.Equal(0, main.ResizeByPixels)
+        Assert.Equal("25", main.ComboBox1.Text)
+        Assert.True(main.ComboBox1.Enabled)
+
+        main.ComboBox3.SelectedItem = "Resize to width"
+        Assert.Equal(1, main.ResizeByPixelsWidth)
+        Assert.True(main.TextBox5.Enabled)
+        Assert.False(main.TextBox6.Enabled)
+
+        main.ComboBox3.SelectedItem = "No resize"
+        Assert.Equal(1, main.ResizeNo)
+        Assert.Equal(0, main.ResizeByPixelsWidth)
+    End Sub
+
+    <Fact>
+    Public Sub ProfileEditorSavesACustomProfileThatThenAppearsInTheList()
+        Dim main As CymeVel.PM_Main = StartMain()
+        main.Button2.PerformClick()
+        Dim grid As DataGridView = main.ProfileEditor_DataGridView1
+        ' A blank profile row, then typed in as a user would (Mono's grid adds its new row twice).
+        CType(CType(grid.DataSource, BindingSource).DataSource, DataTable).Rows.Add()
+        EditCell(grid, 0, 0, "Square")
+        EditCell(grid, 0, 3, "640")
+        EditCell(grid, 0, 5, "640")
+        main.Button6.PerformClick()
+
+        Assert.Contains("Square", main.ComboBox3.Items.Cast(Of String)())
+        Assert.Contains("Square", File.ReadAllText(main.userprofilepathXML))
+        main.ComboBox3.SelectedItem = "Square"
+        Assert.Equal(1, main.ResizeByPixels)
+        Assert.Equal("640", main.TextBox5.Text)
+    End Sub
+
+    ' Types a value into a cell of the grid, as a user would.
+    Private Shared Sub EditCell(grid As DataGridView, row As Integer, column As Integer, value As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = value
+        grid.EndEdit()
+    End Sub
+End Class
