@@ -131,7 +131,7 @@ Restart:
             If InStr(UCase(the_data), "/DIRECTORY=") <> 0 Then
 
                 Dim ReDirectory As String = the_data
-                cmdline_PathIn = ReDirectory.Replace("/DIRECTORY=", "")
+                cmdline_PathIn = ReDirectory.Replace("/DIRECTORY=", "").Trim()
                 TextBox1.Text = Path.GetFullPath(cmdline_PathIn)
                 ' /DIRECTORY= only prefills the folder. Resetting to 0 lets the window open as a
                 ' normal interactive session.

@@ -301,7 +301,8 @@ Partial Public Class PM_Main
 
                 Dim sure As Imaging.ImageFormat = img.RawFormat 'This is needed to prevent an occasional formatexception on memorystream. do NOT remove.
                 If QuickConvert.imgquickconvert = 0 Then
-                    If ShowImgPreview = True Then Processing.PictureBox3.Image = img
+                    ' A copy, since ToFile disposes img while the preview still shows it.
+                    If ShowImgPreview = True Then Processing.PictureBox3.Image = New Bitmap(img)
                 End If
                 ImgMemErr = 0
                 Exit Sub

@@ -80,6 +80,10 @@ Public Class QuickConvert
         ' basedir is the parent of the first dropped item, without a trailing backslash. For
         ' example, "C:\Photos\Trip" gives "C:\Photos". ConvertImages cuts every source folder at
         ' basedir to rebuild the structure.
+        ' The paths are taken apart at "\" as Windows gives them, so other systems' "/" becomes "\".
+        For i = 0 To QC_FilePath.Length - 1
+            QC_FilePath(i) = QC_FilePath(i).Replace(IO.Path.DirectorySeparatorChar, "\")
+        Next
         spltpath = Split(QC_FilePath(0), "\")
         Application.DoEvents()
 
@@ -140,6 +144,9 @@ Public Class QuickConvert
         ReDim Preserve templist(templist.Length - 2)
         ReDim AllFiles(templist.Length - 1)
         templist.CopyTo(AllFiles, 0)
+        For i = 0 To AllFiles.Length - 1
+            AllFiles(i) = AllFiles(i).Replace(IO.Path.DirectorySeparatorChar, "\")
+        Next
 
         Application.DoEvents()
 
@@ -199,7 +206,8 @@ Public Class QuickConvert
         Dim filelist(0) As String
         For Each extension In PM_Main.FileTypesToConvert
 
-            filelist = IO.Directory.GetFiles(FilePathToUse, "*" & extension, IO.SearchOption.AllDirectories)
+            ' Matched without regard to case, as Windows matches a pattern; elsewhere a pattern is exact.
+            filelist = Array.FindAll(IO.Directory.GetFiles(FilePathToUse, "*", IO.SearchOption.AllDirectories), Function(f) UCase(f).EndsWith(UCase(extension)))
             If filelist.Length > 0 Then
                 j = alist.Length
                 ReDim Preserve alist(alist.Length + filelist.Length - 1)

@@ -15,12 +15,40 @@ Public MustInherit Class AppTest
         File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "CymeVel", "CustomProfiles.xml"))
     End Sub
 
-    ' Opens the main window as the program does: through its default instance.
-    Protected Function StartMain() As CymeVel.PM_Main
+    ' Opens the main window as the program does, through its default instance, given these
+    ' command-line arguments.
+    Protected Function StartMain(ParamArray args As String()) As CymeVel.PM_Main
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            SetValue(CymeVel.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(args))
         Dim main As CymeVel.PM_Main = CymeVel.My.MyProject.Forms.PM_Main
         main.Show()
         Application.DoEvents()
         Return main
+    End Function
+
+    ' Types a folder into the Convert tab's input box and waits for its listing.
+    Protected Shared Sub TypeFolder(main As CymeVel.PM_Main, folder As String)
+        main.TextBox1.Text = folder
+        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(main.TextBox1, {New KeyEventArgs(Keys.End)})
+        Settle(main)
+    End Sub
+
+    ' Lets the listing thread the program started finish, answering its calls to the window.
+    Protected Shared Sub Settle(main As CymeVel.PM_Main)
+        Do While main.thread_GetList IsNot Nothing AndAlso main.thread_GetList.IsAlive
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Application.DoEvents()
+    End Sub
+
+    ' Runs the program as its own process with these arguments and waits for it to end.
+    Protected Shared Function RunProgram(ParamArray args As String()) As Process
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Application.StartupPath, "CymeVel.exe") & """ " &
+                                                              String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False})
+        If Not p.WaitForExit(60000) Then p.Kill()
+        Return p
     End Function
 
     ' Writes a w x h image filled with one colour, in the format its extension names.
@@ -64,12 +92,12 @@ Public MustInherit Class AppTest
         Return box.Text
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         CymeVel.My.MyProject.Forms.PM_Main = Nothing
         CymeVel.My.MyProject.Forms.Processing = Nothing
         CymeVel.My.MyProject.Forms.QuickConvert = Nothing
         Try
-            Directory.Delete(Root, True)
+            If Environment.GetEnvironmentVariable("KEEP") = "" Then Directory.Delete(Root, True)
         Catch
         End Try
     End Sub

@@ -1,0 +1,95 @@
+' Jobs 3, 21, 22 and 23: listing a folder, Quick Convert and the command line, which reach files
+' through the kernel32 stand-in.
+Public Class ListingTests
+    Inherits AppTest
+
+    <Fact>
+    Public Sub TypingAFolderCountsItsImagesAndCheckBox1AddsSubfolders()
+        MakeImage("in/a.jpg", 8, 8, Color.Red)
+        MakeImage("in/b.PNG", 8, 8, Color.Red)
+        MakeImage("in/sub/c.bmp", 8, 8, Color.Red)
+        File.WriteAllText(Path.Combine(Root, "in", "notes.txt"), "")
+        Dim main As CymeVel.PM_Main = StartMain()
+
+        TypeFolder(main, Path.Combine(Root, "in"))
+        Assert.Equal("Convert 2 images", main.Button5.Text)
+        Assert.True(main.Button5.Enabled)
+
+        main.CheckBox1.Checked = True
+        Settle(main)
+        Assert.Equal("Convert 3 images", main.Button5.Text)
+
+        TypeFolder(main, Path.Combine(Root, "missing"))
+        Assert.Equal("Convert 0 images", main.Button5.Text)
+        Assert.False(main.Button5.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub QuickConvertDropOfAFolderConvertsIntoTheChosenFolderKeepingSubfolders()
+        MakeImage("drop/top.jpg", 40, 30, Color.Red)
+        MakeImage("drop/deep/b.png", 20, 10, Color.Blue)
+        Dim main As CymeVel.PM_Main = StartMain()
+        main.ComboBox3.SelectedItem = "(*) Half size :: 50%"
+        main.QC_SelectedPath = Path.Combine(Root, "qc")
+        main.ButtonQCM.PerformClick()
+        Dim qc As CymeVel.QuickConvert = CymeVel.My.MyProject.Forms.QuickConvert
+        Assert.True(qc.Visible)
+        Assert.False(main.Visible)
+
+        Dim drop As New DataObject(DataFormats.FileDrop, {Path.Combine(Root, "drop")})
+        Answering(Sub() GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                      Invoke(qc.PictureBox1, {New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)}))
+
+        Using b As New Bitmap(Path.Combine(Root, "qc", "drop", "top.jpg"))
+            Assert.Equal(New Size(20, 15), b.Size)
+        End Using
+        Assert.True(File.Exists(Path.Combine(Root, "qc", "drop", "deep", "b.png")))
+        Assert.Contains(Path.Combine(Root, "qc"), Messages.Single())
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineConvertsWithoutTheWindowAndExits()
+        MakeImage("in/a.jpg", 40, 30, Color.Red)
+        Dim out As String = Path.Combine(Root, "out")
+        Dim p As Process = RunProgram("/IN=" & Path.Combine(Root, "in") & ";", "/OUT=" & out & ";", "/CONVERT:P=50;")
+        Assert.True(p.HasExited)
+        Using b As New Bitmap(Path.Combine(out, "a.jpg"))
+            Assert.Equal(New Size(20, 15), b.Size)
+        End Using
+
+        RunProgram("/IN=" & Path.Combine(Root, "in") & ";", "/OUT=" & out & ";", "/CONVERT:W=64@H=48;")
+        Using b As New Bitmap(Path.Combine(out, "a.jpg"))
+            Assert.Equal(New Size(64, 48), b.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DirectoryOptionFillsTheInputFolder()
+        Directory.CreateDirectory(Path.Combine(Root, "in"))
+        Dim main As CymeVel.PM_Main = StartMain("/DIRECTORY=" & Path.Combine(Root, "in"))
+        Settle(main)
+        Assert.Equal(Path.Combine(Root, "in"), main.TextBox1.Text.Trim())
+        Assert.True(main.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ReloadOptionRestoresThePreviousSettings()
+        CymeVel.My.MySettings.Default.PreviousPaths = "tb1=" & Root & "*tb2=" & Path.Combine(Root, "out")
+        CymeVel.My.MySettings.Default.PreviousProfile = "combo3=8"
+        CymeVel.My.MySettings.Default.PreviousConversionSettings = "check7*"
+        Dim main As CymeVel.PM_Main = StartMain("/RELOAD")
+        Settle(main)
+        Assert.Equal(Root, main.TextBox1.Text)
+        Assert.Equal(Path.Combine(Root, "out"), main.TextBox2.Text)
+        Assert.Equal(8, main.ComboBox3.SelectedIndex)
+        Assert.True(main.CheckBox7.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownOptionShowsTheUsageMessageAndExits()
+        Dim main As CymeVel.PM_Main = Nothing
+        Answering(Sub() main = StartMain("/BOGUS"))
+        Assert.Contains("Incorrect command line usage", Messages.Single())
+        Assert.True(main.IsDisposed Or Not main.Visible)
+    End Sub
+End Class
