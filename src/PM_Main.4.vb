@@ -165,7 +165,7 @@ Partial Public Class PM_Main
                 ElseIf v = "check2" Then
                     CheckBox2.Checked = True
                 ElseIf v = "check3" Then
-                    CheckBox4.Checked = True
+                    CheckBox3.Checked = True
                 ElseIf v = "check4" Then
                     CheckBox4.Checked = True
                 ElseIf InStr(v, "dtp1=") > 0 Then
@@ -239,9 +239,9 @@ Partial Public Class PM_Main
 
 
             'Proxy part
-            If CheckBox1.Checked = True Then
+            If UpdateForm_CheckBox1.Checked = True Then
 
-                Dim MyWebProxy As New WebProxy("http://" + TextBox3.Text + ":" + TextBox4.Text + "/", True)
+                Dim MyWebProxy As New WebProxy("http://" + UpdateForm_TextBox3.Text + ":" + UpdateForm_TextBox4.Text + "/", True)
                 MyWebProxy.Credentials = New NetworkCredential(UpdateForm_TextBox1.Text, UpdateForm_MaskedTextBox1.Text, UpdateForm_TextBox2.Text)
                 myWebRequest.Proxy = MyWebProxy
                 myWebRequest2.Proxy = MyWebProxy

@@ -263,7 +263,7 @@ Partial Public Class PM_Main
         ' The metadata bitmap is disposed before ReadDataToMemory because GDI+ locks the file
         ' while the bitmap lives, and the later open uses FileShare.None.
         If Retain_EXIF = True Then
-            Dim orgimage As Image = New Bitmap(filename)
+            Dim orgimage As Image = New Bitmap(filename.Replace("\", IO.Path.DirectorySeparatorChar))
             propItems = orgimage.PropertyItems
             orgimage.Dispose()
         End If
@@ -278,7 +278,7 @@ Partial Public Class PM_Main
                 ' A metafile is drawn onto a bitmap cleared to white and re-encoded in imgFormat,
                 ' so any transparent background comes out white.
                 If InStr(UCase(filename), ".WMF") Then
-                    Dim orgWMF As Image = Image.FromFile(filename, True)
+                    Dim orgWMF As Image = Image.FromFile(filename.Replace("\", IO.Path.DirectorySeparatorChar), True)
                     Dim bmp As System.Drawing.Bitmap = New Bitmap(orgWMF)
                     Dim g As Graphics = Graphics.FromImage(bmp)
                     g.Clear(Color.White)

@@ -206,4 +206,40 @@ Public Class ConvertTests
 
         Assert.InRange(Directory.GetFiles(OutDir).Length, 1, 29)
     End Sub
+
+    <Fact>
+    Public Sub KeepExifReadsTheOriginalsPropertiesAndConverts()
+        ' Mono's GDI+ writes no metadata into a JPEG, so what is checked is that the run reads the
+        ' original's properties (through its own path) and converts it.
+        MakeImage("in/a.jpg", 16, 16, Color.Red)
+        Dim main As CymeVel.PM_Main = Ready("No resize")
+        main.CheckBox4.Checked = True
+
+        main.Button5.PerformClick()
+
+        Assert.Equal("1", CymeVel.My.MyProject.Forms.Processing.Label23.Text)
+        Assert.True(File.Exists(Path.Combine(OutDir, "a.jpg")))
+    End Sub
+
+    <Fact>
+    Public Sub WmfInputComesOutInTheFormatsTabFormat()
+        Directory.CreateDirectory(InDir)
+        ' A placeable metafile, 100 x 50 units at 96 a inch, holding one rectangle.
+        Dim words As Short() = {&HCDD7S, &H9AC6S, 0, 0, 0, 100, 50, 96, 0, 0, 0,
+                                1, 9, &H300S, 19, 0, 0, 7, 0, 0,
+                                7, 0, &H41BS, 50, 100, 0, 0,
+                                3, 0, 0}
+        For i As Integer = 0 To 9
+            words(10) = words(10) Xor words(i)
+        Next
+        File.WriteAllBytes(Path.Combine(InDir, "d.wmf"), words.SelectMany(Function(w) BitConverter.GetBytes(w)).ToArray())
+        Dim main As CymeVel.PM_Main = Ready("No resize")
+
+        main.Button5.PerformClick()
+
+        Using b As New Bitmap(Path.Combine(OutDir, "d.PNG"))
+            Assert.Equal(ImageFormat.Png, b.RawFormat)
+            Assert.Equal(New Size(100, 50), b.Size)
+        End Using
+    End Sub
 End Class
