@@ -43,6 +43,14 @@ Public MustInherit Class AppTest
         Application.DoEvents()
     End Sub
 
+    ' A port on 127.0.0.1 that nothing listens on.
+    Protected Shared Function FreePort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        FreePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
+
     ' Runs the program as its own process with these arguments and waits for it to end.
     Protected Shared Function RunProgram(ParamArray args As String()) As Process
         Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Application.StartupPath, "CymeVel.exe") & """ " &

@@ -1,4 +1,3 @@
-Imports System.Net
 Imports System.Net.Sockets
 
 ' Jobs 18 and 19: after a batch, the converted images go by e-mail and by FTP to servers that the
@@ -22,10 +21,7 @@ Public Class SendTests
 
     ' Starts a server module of Debian's Python on a free local port and waits until it answers.
     Private Function Serve(arguments As String) As Integer
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
+        Dim port As Integer = FreePort()
         server = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m " & String.Format(arguments, port)) With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
         For i As Integer = 1 To 100

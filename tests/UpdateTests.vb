@@ -1,6 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
-
 ' Job 14: the Updates tab, against the update server's stand-in on 127.0.0.1.
 Public Class UpdateTests
     Inherits AppTest
@@ -10,10 +7,7 @@ Public Class UpdateTests
 
     ' Starts the stand-in on a free port and opens the Updates tab with its proxy set to it.
     Private Function UpdatesTab(Optional withServer As Boolean = True) As CymeVel.PM_Main
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        port = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
+        port = FreePort()
         If withServer Then
             Dim exe As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "..", "stubs", "UpdateServer", "bin", "Debug", "net48", "UpdateServer.exe"))
             server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
