@@ -45,6 +45,18 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub WithoutAnOutputFolderItAsksForOneAndConvertsNothing()
+        MakeImage("in/a.jpg", 8, 8, Color.Red)
+        Dim main As CymeVel.PM_Main = Ready("No resize")
+        main.TextBox2.Text = ""
+
+        Answering(Sub() main.Button5.PerformClick())
+
+        Assert.Equal(main.Form1_msg1, Messages.Single())
+        Assert.False(CymeVel.My.MyProject.Forms.Processing.Visible)
+    End Sub
+
+    <Fact>
     Public Sub EffectAndRotationShowInTheOutput()
         MakeImage("in/a.png", 40, 20, Color.Red)
         Dim main As CymeVel.PM_Main = Ready("No resize")
