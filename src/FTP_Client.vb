@@ -25,8 +25,7 @@ Public Class FTP_Client
             If folder <> "" Then baseUri &= folder & "/"
 
             For Each path As String In files
-                ' The paths are built with "\", which Path.GetFileName does not split on under Mono.
-                Dim name As String = path.Substring(path.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
+                Dim name As String = PM_Main.FileNameOnly(path)
                 StatusLabel.Text = "Uploading " & name & "..."
                 StatusLabel.Refresh()
 

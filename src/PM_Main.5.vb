@@ -243,6 +243,7 @@ Partial Public Class PM_Main
                 End If
                 img = FreeImageAPI.FreeImage.GetBitmap(dib)
                 FreeImageAPI.FreeImage.Unload(dib)
+                dib.SetNull()
             Else
                 FromFile(filename)
             End If

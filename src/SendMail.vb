@@ -21,8 +21,7 @@ Public Class SendMail
             message.Subject = SubjectTextBox.Text
             message.Body = "Attached are " & files.Length & " image(s) converted with " & PM_Main.MsgBoxTitle & "."
             For Each path As String In files
-                ' The paths are built with "\", which Path.GetFileName does not split on under Mono.
-                Dim name As String = path.Substring(path.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
+                Dim name As String = PM_Main.FileNameOnly(path)
                 Dim attachment As New Net.Mail.Attachment(IO.File.OpenRead(path), name)
                 attachment.ContentDisposition.FileName = name
                 message.Attachments.Add(attachment)

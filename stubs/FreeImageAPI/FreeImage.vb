@@ -2,7 +2,6 @@
 ' It holds only the few members CymeVel calls (PM_Main.8.vb ToFile, QuickConvert.vb
 ' ConvertImages) and hands the work to Debian's native libfreeimage (libfreeimage.so.3)
 ' through DllImport. Written from the callers; not the original wrapper's code.
-Imports System.Collections.Generic
 Imports System.Drawing
 Imports System.Drawing.Imaging
 Imports System.IO
@@ -47,11 +46,6 @@ Namespace FreeImageAPI
     Public NotInheritable Class FreeImage
 
         Private Const DllName As String = "libfreeimage.so.3"
-
-        ' Native bitmaps created here and not yet unloaded. Unload frees only these, so a
-        ' null, stale or already-unloaded handle (the caller keeps its copy after Unload)
-        ' is ignored instead of being freed twice.
-        Private Shared ReadOnly live As New HashSet(Of IntPtr)()
 
         Private Sub New()
         End Sub
@@ -118,21 +112,16 @@ Namespace FreeImageAPI
             Return filename.Replace("\"c, Path.DirectorySeparatorChar)
         End Function
 
-        Private Shared Function Track(p As IntPtr) As FIBITMAP
+        Private Shared Function Handle(p As IntPtr) As FIBITMAP
             Dim dib As New FIBITMAP
             dib.data = p
-            If p <> IntPtr.Zero Then
-                SyncLock live
-                    live.Add(p)
-                End SyncLock
-            End If
             Return dib
         End Function
 
         ''' <summary>Loads a file; returns a null FIBITMAP on failure.</summary>
         Public Shared Function Load(format As FREE_IMAGE_FORMAT, filename As String, flags As FREE_IMAGE_LOAD_FLAGS) As FIBITMAP
             If filename Is Nothing OrElse format = FREE_IMAGE_FORMAT.FIF_UNKNOWN Then Return New FIBITMAP
-            Return Track(NativeLoad(CInt(format), NativePath(filename), CInt(flags)))
+            Return Handle(NativeLoad(CInt(format), NativePath(filename), CInt(flags)))
         End Function
 
         ''' <summary>Loads the whole stream (from position 0 when seekable), format detected from
@@ -153,7 +142,7 @@ Namespace FreeImageAPI
                 Try
                     Dim fif As Integer = GetFileTypeFromMemory(mem, 0)
                     If fif < 0 Then Return New FIBITMAP
-                    Return Track(LoadFromMemory(fif, mem, 0))
+                    Return Handle(LoadFromMemory(fif, mem, 0))
                 Finally
                     CloseMemory(mem)
                 End Try
@@ -205,12 +194,8 @@ Namespace FreeImageAPI
             Return NativeSave(CInt(format), dib.data, NativePath(filename), CInt(flags)) <> 0
         End Function
 
-        ''' <summary>Frees the native bitmap. A null or already unloaded handle is ignored.</summary>
+        ''' <summary>Frees the native bitmap; FreeImage ignores a null one.</summary>
         Public Shared Sub Unload(dib As FIBITMAP)
-            If dib.data = IntPtr.Zero Then Return
-            SyncLock live
-                If Not live.Remove(dib.data) Then Return
-            End SyncLock
             NativeUnload(dib.data)
         End Sub
 
