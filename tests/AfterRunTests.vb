@@ -2,16 +2,9 @@
 Public Class AfterRunTests
     Inherits AppTest
 
-    Private ReadOnly InDir As String = Path.Combine(Root, "in")
-    Private ReadOnly OutDir As String = Path.Combine(Root, "out")
-
     Private Function Batch(profile As String) As CymeVel.PM_Main
         MakeImage("in/a.jpg", 8, 8, Color.Red)
-        Dim main As CymeVel.PM_Main = StartMain()
-        main.ComboBox3.SelectedItem = profile
-        TypeFolder(main, InDir)
-        main.TextBox2.Text = OutDir
-        Return main
+        Return Ready(profile)
     End Function
 
     ' A new start that restores the previous settings with one of the three boxes checked.

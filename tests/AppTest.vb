@@ -6,6 +6,8 @@ Public MustInherit Class AppTest
     Implements IDisposable
 
     Protected ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "cymevel-" & Guid.NewGuid().ToString("N"))
+    Protected ReadOnly InDir As String = Path.Combine(Root, "in")
+    Protected ReadOnly OutDir As String = Path.Combine(Root, "out")
     ' The texts of the message boxes answered by Answering.
     Protected ReadOnly Messages As New List(Of String)
 
@@ -23,6 +25,16 @@ Public MustInherit Class AppTest
         Dim main As CymeVel.PM_Main = CymeVel.My.MyProject.Forms.PM_Main
         main.Show()
         Application.DoEvents()
+        Return main
+    End Function
+
+    ' The main window with the input folder listed, an output folder and a profile chosen.
+    Protected Function Ready(profile As String, Optional subfolders As Boolean = False) As CymeVel.PM_Main
+        Dim main As CymeVel.PM_Main = StartMain()
+        main.ComboBox3.SelectedItem = profile
+        main.CheckBox1.Checked = subfolders
+        TypeFolder(main, InDir)
+        main.TextBox2.Text = OutDir
         Return main
     End Function
 

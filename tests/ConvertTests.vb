@@ -4,17 +4,9 @@ Imports System.Drawing.Imaging
 Public Class ConvertTests
     Inherits AppTest
 
-    Private ReadOnly InDir As String = Path.Combine(Root, "in")
-    Private ReadOnly OutDir As String = Path.Combine(Root, "out")
-
-    ' The main window with the input folder listed, an output folder and a profile chosen.
-    Private Function Ready(profile As String, Optional subfolders As Boolean = False) As CymeVel.PM_Main
-        Dim main As CymeVel.PM_Main = StartMain()
-        main.ComboBox3.SelectedItem = profile
-        main.CheckBox1.Checked = subfolders
-        TypeFolder(main, InDir)
-        main.TextBox2.Text = OutDir
-        Return main
+    ' The names of the files in the output folder, in order.
+    Private Function Outputs() As String()
+        Return Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray()
     End Function
 
     Private Shared Function SizeOf(file As String) As Size
@@ -83,7 +75,7 @@ Public Class ConvertTests
 
         main.Button5.PerformClick()
 
-        Assert.Equal({"a.png", "b.png"}, Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+        Assert.Equal({"a.png", "b.png"}, Outputs())
         Using b As New Bitmap(Path.Combine(OutDir, "b.png"))
             Assert.Equal(ImageFormat.Png, b.RawFormat)
         End Using
@@ -100,7 +92,7 @@ Public Class ConvertTests
         main.TextBox3.Text = "50"
         main.TextBox4.Text = "50"
         main.Button5.PerformClick()
-        Assert.Equal({"big.bmp"}, Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)))
+        Assert.Equal({"big.bmp"}, Outputs())
         Assert.Equal("1", p.Label33.Text)
         main.CheckBox9.Checked = False
 
@@ -108,7 +100,7 @@ Public Class ConvertTests
         main.CheckBox10.Checked = True
         main.TextBox10.Text = "5"
         main.Button5.PerformClick()
-        Assert.Equal({"big.bmp"}, Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)))
+        Assert.Equal({"big.bmp"}, Outputs())
         Assert.Equal("1", p.Label23.Text)
         Assert.Equal("1", p.Label33.Text)
         main.CheckBox10.Checked = False
@@ -118,7 +110,7 @@ Public Class ConvertTests
         main.CheckBox5.Checked = True
         main.DateTimePicker1.Value = New DateTime(2010, 1, 1)
         main.Button5.PerformClick()
-        Assert.Equal({"big.bmp"}, Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)))
+        Assert.Equal({"big.bmp"}, Outputs())
         Assert.Equal("1", p.Label33.Text)
     End Sub
 

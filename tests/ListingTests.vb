@@ -11,7 +11,7 @@ Public Class ListingTests
         File.WriteAllText(Path.Combine(Root, "in", "notes.txt"), "")
         Dim main As CymeVel.PM_Main = StartMain()
 
-        TypeFolder(main, Path.Combine(Root, "in"))
+        TypeFolder(main, InDir)
         Assert.Equal("Convert 2 images", main.Button5.Text)
         Assert.True(main.Button5.Enabled)
 
@@ -50,37 +50,36 @@ Public Class ListingTests
     <Fact>
     Public Sub CommandLineConvertsWithoutTheWindowAndExits()
         MakeImage("in/a.jpg", 40, 30, Color.Red)
-        Dim out As String = Path.Combine(Root, "out")
-        Dim p As Process = RunProgram("/IN=" & Path.Combine(Root, "in") & ";", "/OUT=" & out & ";", "/CONVERT:P=50;")
+        Dim p As Process = RunProgram("/IN=" & InDir & ";", "/OUT=" & OutDir & ";", "/CONVERT:P=50;")
         Assert.True(p.HasExited)
-        Using b As New Bitmap(Path.Combine(out, "a.jpg"))
+        Using b As New Bitmap(Path.Combine(OutDir, "a.jpg"))
             Assert.Equal(New Size(20, 15), b.Size)
         End Using
 
-        RunProgram("/IN=" & Path.Combine(Root, "in") & ";", "/OUT=" & out & ";", "/CONVERT:W=64@H=48;")
-        Using b As New Bitmap(Path.Combine(out, "a.jpg"))
+        RunProgram("/IN=" & InDir & ";", "/OUT=" & OutDir & ";", "/CONVERT:W=64@H=48;")
+        Using b As New Bitmap(Path.Combine(OutDir, "a.jpg"))
             Assert.Equal(New Size(64, 48), b.Size)
         End Using
     End Sub
 
     <Fact>
     Public Sub DirectoryOptionFillsTheInputFolder()
-        Directory.CreateDirectory(Path.Combine(Root, "in"))
-        Dim main As CymeVel.PM_Main = StartMain("/DIRECTORY=" & Path.Combine(Root, "in"))
+        Directory.CreateDirectory(InDir)
+        Dim main As CymeVel.PM_Main = StartMain("/DIRECTORY=" & InDir)
         Settle(main)
-        Assert.Equal(Path.Combine(Root, "in"), main.TextBox1.Text.Trim())
+        Assert.Equal(InDir, main.TextBox1.Text.Trim())
         Assert.True(main.Visible)
     End Sub
 
     <Fact>
     Public Sub ReloadOptionRestoresThePreviousSettings()
-        CymeVel.My.MySettings.Default.PreviousPaths = "tb1=" & Root & "*tb2=" & Path.Combine(Root, "out")
+        CymeVel.My.MySettings.Default.PreviousPaths = "tb1=" & Root & "*tb2=" & OutDir
         CymeVel.My.MySettings.Default.PreviousProfile = "combo3=8"
         CymeVel.My.MySettings.Default.PreviousConversionSettings = "check7*"
         Dim main As CymeVel.PM_Main = StartMain("/RELOAD")
         Settle(main)
         Assert.Equal(Root, main.TextBox1.Text)
-        Assert.Equal(Path.Combine(Root, "out"), main.TextBox2.Text)
+        Assert.Equal(OutDir, main.TextBox2.Text)
         Assert.Equal(8, main.ComboBox3.SelectedIndex)
         Assert.True(main.CheckBox7.Checked)
     End Sub

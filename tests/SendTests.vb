@@ -11,12 +11,8 @@ Public Class SendTests
     Private Function Batch() As String()
         MakeImage("in/a.jpg", 16, 16, Color.Red)
         MakeImage("in/b.png", 8, 8, Color.Blue)
-        Dim main As CymeVel.PM_Main = StartMain()
-        main.ComboBox3.SelectedItem = "No resize"
-        TypeFolder(main, Path.Combine(Root, "in"))
-        main.TextBox2.Text = Path.Combine(Root, "out")
-        main.Button5.PerformClick()
-        Return {Path.Combine(Root, "out", "a.jpg"), Path.Combine(Root, "out", "b.png")}
+        Ready("No resize").Button5.PerformClick()
+        Return {Path.Combine(OutDir, "a.jpg"), Path.Combine(OutDir, "b.png")}
     End Function
 
     ' Starts a server module of Debian's Python on a free local port and waits until it answers.

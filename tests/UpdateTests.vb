@@ -2,6 +2,7 @@
 Public Class UpdateTests
     Inherits AppTest
 
+    Private ReadOnly serverDir As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "..", "stubs", "UpdateServer", "bin", "Debug", "net48"))
     Private server As Process
     Private port As Integer
 
@@ -9,8 +10,7 @@ Public Class UpdateTests
     Private Function UpdatesTab(Optional withServer As Boolean = True) As CymeVel.PM_Main
         port = FreePort()
         If withServer Then
-            Dim exe As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "..", "stubs", "UpdateServer", "bin", "Debug", "net48", "UpdateServer.exe"))
-            server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(serverDir, "UpdateServer.exe") & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             server.StandardOutput.ReadLine()
         End If
         Dim main As CymeVel.PM_Main = StartMain()
@@ -41,8 +41,7 @@ Public Class UpdateTests
                   End Sub, DialogResult.No)
         Assert.Equal(main.UpdateForm_msg6, Messages(0))
         Assert.Contains(main.UpdateForm_msg8, Messages(1))
-        Dim served As String = Path.Combine(Path.GetDirectoryName(server.StartInfo.Arguments.Split(""""c)(1)), "CymeVel_Setup.exe")
-        Assert.Equal(File.ReadAllBytes(served), File.ReadAllBytes(installer))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(serverDir, "CymeVel_Setup.exe")), File.ReadAllBytes(installer))
     End Sub
 
     <Fact>
