@@ -570,12 +570,12 @@ ShowMainForm:
             If My.Settings.AutoUpdate = 1 Then
 
                 'check for update
-                ButtonTab5_Click(Me, EventArgs.Empty)
+                ButtonTab5_Click(ButtonTab5, EventArgs.Empty)
                 UpdateForm_Button1_Click(Me, EventArgs.Empty)
 
                 ' The update tab stays visible only when the online version is newer.
                 If current_version >= online_version Then
-                    ButtonTab1_Click(Me, EventArgs.Empty)
+                    ButtonTab1_Click(ButtonTab1, EventArgs.Empty)
                 End If
 
             End If

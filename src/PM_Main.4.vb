@@ -413,8 +413,8 @@ Partial Public Class PM_Main
 
     Private Sub ButtonQCM_Click(sender As Object, e As EventArgs) Handles ButtonQCM.Click
         PictureBox5.Focus()
-        Me.Hide()
         Me.ShowInTaskbar = False
+        Me.Hide()
         QuickConvert.Show()
         QuickConvert.BringToFront()
 

@@ -73,6 +73,25 @@ Public Class StartTests
         Assert.Equal("640", main.TextBox5.Text)
     End Sub
 
+    <Fact>
+    Public Sub ClosingWithPictureBox2SavesTheSettings()
+        ' Runs the program as its start does, and clicks PictureBox2 once the window is up.
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   If Application.OpenForms.Count = 0 Then Return
+                                   t.Stop()
+                                   Dim main As CymeVel.PM_Main = CymeVel.My.MyProject.Forms.PM_Main
+                                   main.UpdateForm_CheckBox1.Checked = True
+                                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                       Invoke(main.PictureBox2, {EventArgs.Empty})
+                               End Sub
+            t.Start()
+            CymeVel.My.MyProject.Application.Run({})
+        End Using
+        CymeVel.My.MySettings.Default.Reload()
+        Assert.Equal(1, CymeVel.My.MySettings.Default.UseProxy)
+    End Sub
+
     ' Types a value into a cell of the grid, as a user would.
     Private Shared Sub EditCell(grid As DataGridView, row As Integer, column As Integer, value As String)
         grid.CurrentCell = grid.Rows(row).Cells(column)

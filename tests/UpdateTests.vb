@@ -53,6 +53,20 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub StartUpCheckWithNoNewerVersionReturnsToTheConvertTab()
+        CymeVel.My.MySettings.Default.AutoUpdate = 1
+        Dim main As CymeVel.PM_Main = Nothing
+        Answering(Sub() main = StartMain())
+        Assert.Equal(main.UpdateForm_msg1, Messages.Single())
+        Assert.True(main.Panel1.Visible)
+        Assert.False(main.Panel5.Visible)
+        Assert.NotNull(main.ButtonTab1.BackgroundImage)
+        main.ButtonTab2.PerformClick()
+        Assert.True(main.Panel2.Visible)
+        Assert.False(main.Panel1.Visible Or main.Panel5.Visible)
+    End Sub
+
+    <Fact>
     Public Sub UpdateOptionsAndProxyFieldsAreKept()
         Dim main As CymeVel.PM_Main = UpdatesTab(withServer:=False)
         main.UpdateForm_CheckBox2.Checked = True
