@@ -173,6 +173,8 @@ Partial Public Class PM_Main
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         CancelProcessing = 0
         hrs = 0 : mins = 0 : secs = 0
+        ' A new run's error log entries start with the table opening.
+        WriteErrorStyle = 0
         ' The e-mail and FTP windows send what this run writes.
         FileListArrayToNewPath = Nothing
         FileListArrayToNewPathInt = 0
@@ -192,13 +194,18 @@ Partial Public Class PM_Main
         Processing.ProgressBar1.Maximum = FileListArray.Length
         Processing.ProgressBar1.Value = 0
         Processing.Button11.Visible = True
+        Processing.PictureBox3.Visible = ShowImgPreview
+        Processing.Label7.Visible = ShowImgPreview
         Processing.Show()
         RunInBackground()
 
         For Each filename As String In FileListArray
             If CancelProcessing = 1 Then Exit For
             Application.DoEvents()
+            ' A FileInfo reads the dates when first asked: Refresh takes them now, before ToFile
+            ' may write over the file.
             fileDetail = New FileInfo(filename)
+            fileDetail.Refresh()
             img = Nothing
             ImgSkipCnt = 0 : ImgSkipConvert = 0 : FileDoesNotExist = 0 : ImgMemErr = 0 : IsWMF = 0
 
@@ -244,6 +251,8 @@ Partial Public Class PM_Main
                 img = FreeImageAPI.FreeImage.GetBitmap(dib)
                 FreeImageAPI.FreeImage.Unload(dib)
                 dib.SetNull()
+                ' FromFile is not used here: the image read by FreeImage carries no property items.
+                propItems = New Imaging.PropertyItem() {}
             Else
                 FromFile(filename)
             End If
@@ -298,11 +307,14 @@ NextFile:
 
         StopInBackground()
         Processing.Button11.Visible = False
+        ' The preview lies over the after-run buttons.
+        Processing.PictureBox3.Visible = False
+        Processing.Label7.Visible = False
         Processing.Button1.Visible = True
         Processing.Button2.Visible = True
         Processing.Button3.Visible = True
         Processing.Button8.Visible = True
-        Processing.Label1.Text = Form1_msg2
+        Processing.Label1.Text = If(CancelProcessing = 1, Form1_msg7, Form1_msg2)
         Processing.Label1.Visible = True
     End Sub
 

@@ -238,13 +238,19 @@ Partial Public Class PM_Main
             img.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End If
 
+        ' Each flip is a pair of rotate-and-flip turns, since libgdiplus ignores a pure flip
+        ' (RotateNoneFlipX, Rotate180FlipX) on a bitmap that was drawn on or copied.
         If ApplyFlip_H = True Then
-            img.RotateFlip(RotateFlipType.RotateNoneFlipX)
+            ' 90 then 270 with FlipX: a horizontal flip.
+            img.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            img.RotateFlip(RotateFlipType.Rotate270FlipX)
         End If
 
         If ApplyFlip_V = True Then
-            ' Rotate180FlipX is the same transform as RotateNoneFlipY, a vertical flip.
-            img.RotateFlip(RotateFlipType.Rotate180FlipX)
+            ' 90 then 90 with FlipX is Rotate180FlipX, the same transform as RotateNoneFlipY, a
+            ' vertical flip.
+            img.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            img.RotateFlip(RotateFlipType.Rotate90FlipX)
         End If
     End Sub
 

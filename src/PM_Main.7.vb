@@ -501,6 +501,9 @@ Partial Public Class PM_Main
     End Sub
     Public Sub GetListThread1()
         GetList()
+        ' One search per extension lists a .tif twice (".TIF" is found in ".TIFF"), so the count
+        ' is taken without duplicates, as Button5_Click converts them.
+        RemoveDuplicates(FileListArray)
         PictureBox7.Visible = False
         Try
 

@@ -260,17 +260,16 @@ Partial Public Class PM_Main
 
 #Region " Open Images to Process "
     Sub FromFile(ByVal filename As String)
-        ' The metadata bitmap is disposed before ReadDataToMemory because GDI+ locks the file
-        ' while the bitmap lives, and the later open uses FileShare.None.
-        If Retain_EXIF = True Then
-            Dim orgimage As Image = New Bitmap(filename.Replace("\", IO.Path.DirectorySeparatorChar))
-            propItems = orgimage.PropertyItems
-            orgimage.Dispose()
-        End If
-
         If SetFormatForAll = 0 Then SetImgFormat(filename)
 
         Try
+            ' The metadata bitmap is disposed before ReadDataToMemory because GDI+ locks the file
+            ' while the bitmap lives, and the later open uses FileShare.None.
+            If Retain_EXIF = True Then
+                Dim orgimage As Image = New Bitmap(filename.Replace("\", IO.Path.DirectorySeparatorChar))
+                propItems = orgimage.PropertyItems
+                orgimage.Dispose()
+            End If
             ReadDataToMemory(filename)
             Processing.Refresh()
 
@@ -362,10 +361,14 @@ Partial Public Class PM_Main
         Dim filenm As String = System.IO.Path.GetFileNameWithoutExtension(filename)
         Dim ext As String = System.IO.Path.GetExtension(filename)
         If Retain_EXIF = True Then
-            ' Metadata is put back before encoding so that the saved file carries it.
-            For Each pi As Imaging.PropertyItem In propItems
-                img.SetPropertyItem(pi)
-            Next
+            ' Metadata is put back before encoding so that the saved file carries it. libgdiplus
+            ' (Mono) refuses SetPropertyItem, and the image is then saved without it.
+            Try
+                For Each pi As Imaging.PropertyItem In propItems
+                    img.SetPropertyItem(pi)
+                Next
+            Catch ex As NotSupportedException
+            End Try
         End If
 
         If SetFormatForAll = 1 Then
@@ -382,15 +385,18 @@ Partial Public Class PM_Main
         Try
             img.Save(s10, imgFormat)
             ' TIFF is first encoded by GDI+, then reloaded by FreeImage and written straight to
-            ' filename. The setting selects no compression for 0 or LZW for 1. The GoTo skips
-            ' writeToDisk, so TIFF output bypasses SimulationMode and is not added to
-            ' FileListArrayToNewPath.
+            ' filename. The setting selects no compression for 0 or LZW for 1. As in the
+            ' writeToDisk branch below, which the GoTo skips, SimulationMode writes nothing and
+            ' the written file is added to FileListArrayToNewPath.
             If InStr(LCase(filename), ".tif") Or InStr(LCase(filename), ".tiff") Then
                 Dim siez As FreeImageAPI.FIBITMAP = FreeImageAPI.FreeImage.LoadFromStream(s10)
-                If LCase(My.Settings.TIF_Enc_Comp) = 0 Then
-                    FreeImageAPI.FreeImage.Save(FIF_TIFF, siez, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_NONE)
-                ElseIf LCase(My.Settings.TIF_Enc_Comp) = 1 Then
-                    FreeImageAPI.FreeImage.Save(FIF_TIFF, siez, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_LZW)
+                If SimulationMode = 0 Then
+                    If LCase(My.Settings.TIF_Enc_Comp) = 0 Then
+                        FreeImageAPI.FreeImage.Save(FIF_TIFF, siez, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_NONE)
+                    ElseIf LCase(My.Settings.TIF_Enc_Comp) = 1 Then
+                        FreeImageAPI.FreeImage.Save(FIF_TIFF, siez, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_LZW)
+                    End If
+                    FileListToNewPathArrayBuilder(filename)
                 End If
                 FreeImageAPI.FreeImage.Unload(siez) : siez.SetNull() : GoTo DisposeStreams
             Else
@@ -525,7 +531,7 @@ DisposeStreams:
         thetime = DateTime.Now()
         ' Fields are not zero-padded, so 9:05:07 is written as 9:5.7.
         finaltime = thetime.Day() & "/" & thetime.Month() & "/" & thetime.Year() & " - " & thetime.Hour() & ":" & thetime.Minute() & "." & thetime.Second()
-        ' The body and table opening are written once per run; WriteErrorStyle then stays 1.
+        ' The body and table opening are written once per run: Button5_Click resets WriteErrorStyle.
         If WriteErrorStyle = 0 Then
             ou.WriteLine("<body topmargin='0' leftmargin='0' rightmargin='0'><table style='font-family:segoe UI; font-size: 8pt;' cellpadding='0' cellspacing='0'>")
             ou.WriteLine("<tr><td width=150>&nbsp;</td><td width=200>&nbsp;</td><td>&nbsp;</td></tr>")

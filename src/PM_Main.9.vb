@@ -266,15 +266,27 @@ Partial Public Class PM_Main
     ''' The label text is handed to the shell, so whatever the label shows is what gets opened.
     ''' </summary>
     Private Sub About_Label2_Click(sender As Object, e As EventArgs) Handles About_Label2.Click
-        Process.Start(About_Label2.Text)
+        ShellOpen(About_Label2.Text)
     End Sub
 
     Private Sub About_Label3_Click(sender As Object, e As EventArgs) Handles About_Label3.Click
-        Process.Start(About_Label3.Text)
+        ShellOpen(About_Label3.Text)
     End Sub
 
     Private Sub About_Label4_Click(sender As Object, e As EventArgs) Handles About_Label4.Click
-        Process.Start(About_Label4.Text)
+        ShellOpen(About_Label4.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Hands an address or a document to the shell. Mono's shell execution never starts the
+    ''' desktop's opener, so under Mono it goes to xdg-open.
+    ''' </summary>
+    Sub ShellOpen(ByVal address As String)
+        If Type.GetType("Mono.Runtime") Is Nothing Then
+            Process.Start(address)
+        Else
+            Process.Start("xdg-open", """" & address & """")
+        End If
     End Sub
 #End Region
 
@@ -465,7 +477,7 @@ Partial Public Class PM_Main
     ''' </summary>
     Private Sub PictureBox22_Click(sender As Object, e As EventArgs) Handles PictureBox22.Click
         Try
-            System.Diagnostics.Process.Start(errorlog)
+            ShellOpen(errorlog.Replace("\", IO.Path.DirectorySeparatorChar))
         Catch ex As Exception
             Exit Sub
         End Try
@@ -481,12 +493,12 @@ Partial Public Class PM_Main
 
     Private Sub PictureBox23_Click(sender As Object, e As EventArgs) Handles PictureBox23.Click
         'paypal button initial click
-        System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=donations%40software%2eexample&lc=US&item_name=Photo%20Magician&no_note=0&currency_code=GBP&bn=PP%2dDonationsBF%3abtn_donateCC_LG%2egif%3aNonHostedGuest")
+        ShellOpen("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=donations%40software%2eexample&lc=US&item_name=Photo%20Magician&no_note=0&currency_code=GBP&bn=PP%2dDonationsBF%3abtn_donateCC_LG%2egif%3aNonHostedGuest")
 
     End Sub
 
     Private Sub PictureBox32_Click(sender As Object, e As EventArgs) Handles PictureBox32.Click
-        System.Diagnostics.Process.Start("http://www.justhost.com/track/examplepartner")
+        ShellOpen("http://www.justhost.com/track/examplepartner")
     End Sub
 
     Private Sub PictureBox32_MouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox32.MouseMove

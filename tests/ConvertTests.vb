@@ -32,7 +32,8 @@ Public Class ConvertTests
         Assert.Equal("2", p.Label23.Text)
         Assert.Equal("0", p.Label33.Text)
         Assert.True(p.Button1.Visible And p.Button2.Visible And p.Button3.Visible And p.Button8.Visible)
-        Assert.False(p.Button11.Visible)
+        Assert.False(p.Button11.Visible Or p.PictureBox3.Visible)
+        Assert.Equal(main.Form1_msg2, p.Label1.Text)
         Assert.Equal(2, main.FileListArrayToNewPath.Length)
     End Sub
 
@@ -62,6 +63,37 @@ Public Class ConvertTests
             Dim c As Color = b.GetPixel(10, 20)
             Assert.Equal(c.R, c.G)
             Assert.Equal(c.G, c.B)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FlipsMirrorTheOutputWithAndWithoutResize()
+        ' Left half red, right half blue, bottom right quarter green.
+        Using b As New Bitmap(40, 20)
+            Using g As Graphics = Graphics.FromImage(b)
+                g.Clear(Color.Red)
+                g.FillRectangle(Brushes.Blue, 20, 0, 20, 20)
+                g.FillRectangle(Brushes.Lime, 20, 10, 20, 10)
+            End Using
+            Directory.CreateDirectory(InDir)
+            b.Save(Path.Combine(InDir, "a.png"), ImageFormat.Png)
+        End Using
+        Dim main As CymeVel.PM_Main = Ready("No resize")
+        main.Rotate_CheckBox4.Checked = True
+        main.Button5.PerformClick()
+        Using b As New Bitmap(Path.Combine(OutDir, "a.png"))
+            Assert.Equal(Color.Blue.ToArgb(), b.GetPixel(5, 5).ToArgb())
+            Assert.Equal(Color.Lime.ToArgb(), b.GetPixel(5, 15).ToArgb())
+        End Using
+
+        main.Rotate_CheckBox4.Checked = False
+        main.Rotate_CheckBox5.Checked = True
+        main.ComboBox3.SelectedItem = "(*) Half size :: 50%"
+        main.Button5.PerformClick()
+        Using b As New Bitmap(Path.Combine(OutDir, "a.png"))
+            Assert.Equal(New Size(20, 10), b.Size)
+            Assert.Equal(Color.Lime.ToArgb(), b.GetPixel(15, 2).ToArgb())
+            Assert.Equal(Color.Blue.ToArgb(), b.GetPixel(15, 7).ToArgb())
         End Using
     End Sub
 
@@ -117,18 +149,21 @@ Public Class ConvertTests
     <Fact>
     Public Sub SimulationWritesNothing()
         MakeImage("in/a.jpg", 8, 8, Color.Red)
+        ' Named .tif, it is written as TIFF, through FreeImage.
+        MakeImage("in/b.tif", 8, 8, Color.Red)
         Dim main As CymeVel.PM_Main = Ready("No resize")
         main.CheckBox_Simulation.Checked = True
 
         main.Button5.PerformClick()
 
         Assert.Empty(Directory.GetFiles(OutDir))
-        Assert.Equal("1", CymeVel.My.MyProject.Forms.Processing.Label23.Text)
+        Assert.Equal("2", CymeVel.My.MyProject.Forms.Processing.Label23.Text)
     End Sub
 
     <Fact>
     Public Sub OverwriteReplacesTheOriginals()
         Dim a As String = MakeImage("in/a.png", 40, 20, Color.Red)
+        File.SetLastWriteTime(a, New DateTime(2020, 5, 6, 7, 8, 9))
         Dim main As CymeVel.PM_Main = Ready("(*) Half size :: 50%")
         main.TextBox2.Text = ""
         main.CheckBox2.Checked = True
@@ -136,6 +171,7 @@ Public Class ConvertTests
         main.Button5.PerformClick()
 
         Assert.Equal(New Size(20, 10), SizeOf(a))
+        Assert.Equal(New DateTime(2020, 5, 6, 7, 8, 9), File.GetLastWriteTime(a))
         Assert.False(Directory.Exists(OutDir))
     End Sub
 
@@ -153,13 +189,18 @@ Public Class ConvertTests
         Using b As New Bitmap(Path.Combine(OutDir, "a.tif"))
             Assert.Equal(5, BitConverter.ToInt16(b.GetPropertyItem(259).Value, 0))
         End Using
+        Assert.Equal({Path.Combine(OutDir, "a.tif")}, main.FileListArrayToNewPath.Select(Function(f) f.Replace("\", "/")))
+    End Sub
+
+    ' An uncompressed 2 x 1 true-colour TGA, stored top row first: a red and a green pixel.
+    Private Sub MakeTga()
+        Directory.CreateDirectory(InDir)
+        File.WriteAllBytes(Path.Combine(InDir, "c.tga"), {0, 0, 2, 0, 0, 0, 0, 0, 0, 0, 0, 0, 2, 0, 1, 0, 24, 32, 0, 0, 255, 0, 255, 0})
     End Sub
 
     <Fact>
     Public Sub TgaInputComesOutInTheFormatsTabFormat()
-        Directory.CreateDirectory(InDir)
-        ' An uncompressed 2 x 1 true-colour TGA, stored top row first: a red and a green pixel.
-        File.WriteAllBytes(Path.Combine(InDir, "c.tga"), {0, 0, 2, 0, 0, 0, 0, 0, 0, 0, 0, 0, 2, 0, 1, 0, 24, 32, 0, 0, 255, 0, 255, 0})
+        MakeTga()
         Dim main As CymeVel.PM_Main = StartMain()
         main.ButtonTab3.PerformClick()
         main.Formats_ComboBox4.SelectedItem = "BMP"
@@ -193,6 +234,8 @@ Public Class ConvertTests
         main.ButtonTab3.PerformClick()
         main.ErrorLog_ButtonClear.PerformClick()
         Assert.False(File.Exists(main.errorlog))
+        main.Button5.PerformClick()
+        Assert.Contains("<table", File.ReadAllText(main.errorlog))
     End Sub
 
     <Fact>
@@ -209,20 +252,30 @@ Public Class ConvertTests
         End Using
 
         Assert.InRange(Directory.GetFiles(OutDir).Length, 1, 29)
+        Assert.Equal(main.Form1_msg7, p.Label1.Text)
     End Sub
 
     <Fact>
-    Public Sub KeepExifReadsTheOriginalsPropertiesAndConverts()
-        ' Mono's GDI+ writes no metadata into a JPEG, so what is checked is that the run reads the
-        ' original's properties (through its own path) and converts it.
-        MakeImage("in/a.jpg", 16, 16, Color.Red)
+    Public Sub KeepExifConvertsEveryReadableImageAndLogsTheRest()
+        ' Mono's GDI+ keeps no metadata, so what is checked is that the run converts and goes on:
+        ' a FreeImage input first, then a PNG with property items resized, and a broken file.
+        MakeTga()
         Dim main As CymeVel.PM_Main = Ready("No resize")
         main.CheckBox4.Checked = True
+        File.Delete(main.errorlog)
+        main.Button5.PerformClick()
+        Assert.Equal("1", CymeVel.My.MyProject.Forms.Processing.Label23.Text)
 
+        File.Delete(Path.Combine(InDir, "c.tga"))
+        MakeImage("in/a.png", 16, 16, Color.Red)
+        File.WriteAllText(Path.Combine(InDir, "broken.jpg"), "not an image")
+        TypeFolder(main, InDir)
+        main.ComboBox3.SelectedItem = "(*) Half size :: 50%"
         main.Button5.PerformClick()
 
-        Assert.Equal("1", CymeVel.My.MyProject.Forms.Processing.Label23.Text)
-        Assert.True(File.Exists(Path.Combine(OutDir, "a.jpg")))
+        Assert.Equal(New Size(8, 8), SizeOf(Path.Combine(OutDir, "a.png")))
+        Assert.Equal("1", CymeVel.My.MyProject.Forms.Processing.Label33.Text)
+        Assert.Contains("broken.jpg", File.ReadAllText(main.errorlog))
     End Sub
 
     <Fact>

@@ -7,17 +7,19 @@ Public Class ListingTests
     Public Sub TypingAFolderCountsItsImagesAndCheckBox1AddsSubfolders()
         MakeImage("in/a.jpg", 8, 8, Color.Red)
         MakeImage("in/b.PNG", 8, 8, Color.Red)
+        ' Found by the searches for both .TIF and .TIFF, and counted once.
+        MakeImage("in/e.tif", 8, 8, Color.Red)
         MakeImage("in/sub/c.bmp", 8, 8, Color.Red)
         File.WriteAllText(Path.Combine(Root, "in", "notes.txt"), "")
         Dim main As CymeVel.PM_Main = StartMain()
 
         TypeFolder(main, InDir)
-        Assert.Equal("Convert 2 images", main.Button5.Text)
+        Assert.Equal("Convert 3 images", main.Button5.Text)
         Assert.True(main.Button5.Enabled)
 
         main.CheckBox1.Checked = True
         Settle(main)
-        Assert.Equal("Convert 3 images", main.Button5.Text)
+        Assert.Equal("Convert 4 images", main.Button5.Text)
 
         TypeFolder(main, Path.Combine(Root, "missing"))
         Assert.Equal("Convert 0 images", main.Button5.Text)

@@ -1,4 +1,5 @@
-' Jobs 1, 2, 5 and 6: the start, the tabs, the resize profiles and the profile editor.
+' Jobs 1, 2, 5, 6 and 15: the start, the tabs, the resize profiles, the profile editor and the
+' About links.
 Public Class StartTests
     Inherits AppTest
 
@@ -14,6 +15,30 @@ Public Class StartTests
         Assert.Equal(19, main.ComboBox4.Items.Count)
         Assert.Equal("No resize", main.ComboBox3.Items(0))
         Assert.Contains("(*) Web :: 800x600", main.ComboBox3.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub AboutLinksAndTheErrorLogGoToTheDesktopsOpener()
+        ' A stand-in xdg-open, first on PATH, logs what it is given.
+        Dim log As String = Path.Combine(Root, "opened.log")
+        File.WriteAllText(Path.Combine(Root, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & log & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(Root, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Root & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim main As CymeVel.PM_Main = StartMain()
+        Dim clicked As Control() = {main.About_Label2, main.About_Label3, main.About_Label4, main.PictureBox23, main.PictureBox32, main.PictureBox22}
+        For i As Integer = 1 To clicked.Length
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(clicked(i - 1), {EventArgs.Empty})
+            For wait As Integer = 1 To 100
+                If File.Exists(log) AndAlso File.ReadAllLines(log).Length = i Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
+        Next
+
+        Dim opened As String() = File.ReadAllLines(log)
+        Assert.Equal({main.About_Label2.Text, main.About_Label3.Text, main.About_Label4.Text}, opened.Take(3))
+        Assert.StartsWith("https://www.paypal.com/", opened(3))
+        Assert.StartsWith("http://www.justhost.com/", opened(4))
+        Assert.Equal(Path.Combine(Application.StartupPath, "errorlog.html"), opened(5))
     End Sub
 
     <Fact>
