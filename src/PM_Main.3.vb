@@ -241,6 +241,7 @@ Restart:
                             If ex_dt.Length <> 19 Then
                                 MsgBox("DateTime has to be formatted as:- dd:mm:yyyy:hh:mm:ss", MsgBoxStyle.Critical, "Incorrect DateTime usage")
                                 Application.Exit()
+                                Exit Sub
                             End If
 
                             'Split DateTime Int parts
@@ -541,7 +542,9 @@ ShowMainForm:
         HideSplitContainerPanels()
         'set rs
         ComboBox5_SelectedValueChanged(sender, Nothing)
-        Me.Show()
+        ' The caller's Show shows the form. Under Mono, Load runs while the window is still being
+        ' created, so a Show here would raise Shown (and the /RELOAD restore) before the form has
+        ' its UI thread, and the listing thread would find InvokeRequired False.
 
 
     End Sub

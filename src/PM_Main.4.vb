@@ -158,6 +158,7 @@ Partial Public Class PM_Main
         End If
 
         'Conversion settings
+        Dim check1before As Boolean = CheckBox1.Checked
         If Previous_CheckBox3.Checked = True Then
             For Each v As String In PConversionSettings
                 If v = "check1" Then
@@ -188,7 +189,8 @@ Partial Public Class PM_Main
             Next
         End If
 
-        If Previous_CheckBox1.Checked = True And Previous_CheckBox3.Checked = True Then
+        ' Ticking CheckBox1 here has listed the folder already (CheckBox1_CheckedChanged).
+        If CheckBox1.Checked <> check1before Then
             Return
         End If
         TextBox1_KeyUp(sender, Nothing)

@@ -76,12 +76,26 @@ Public Class ListingTests
         CymeVel.My.MySettings.Default.PreviousPaths = "tb1=" & Root & "*tb2=" & OutDir
         CymeVel.My.MySettings.Default.PreviousProfile = "combo3=8"
         CymeVel.My.MySettings.Default.PreviousConversionSettings = "check7*"
+        MakeImage("a.jpg", 8, 8, Color.Red)
         Dim main As CymeVel.PM_Main = StartMain("/RELOAD")
         Settle(main)
         Assert.Equal(Root, main.TextBox1.Text)
         Assert.Equal(OutDir, main.TextBox2.Text)
         Assert.Equal(8, main.ComboBox3.SelectedIndex)
         Assert.True(main.CheckBox7.Checked)
+        ' The restored folder is listed, as typing it would.
+        Assert.Equal("Convert 1 images", main.Button5.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ADateOfTheWrongFormShowsItsMessageAndEndsTheStart()
+        Dim thrown As Exception = Nothing
+        Dim handler As Threading.ThreadExceptionEventHandler = Sub(s, e) thrown = e.Exception
+        AddHandler Application.ThreadException, handler
+        Answering(Sub() StartMain("/IN=" & InDir & ";", "/OUT=" & OutDir & ";", "/CONVERT:P=50;", "/DT=1:1:2030;"))
+        RemoveHandler Application.ThreadException, handler
+        Assert.Contains("dd:mm:yyyy:hh:mm:ss", Messages.Single())
+        Assert.Null(thrown)
     End Sub
 
     <Fact>
