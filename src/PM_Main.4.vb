@@ -208,6 +208,9 @@ Partial Public Class PM_Main
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        ' Unbound, so that Button2 clears and reads again a table no grid is editing; Mono's grid
+        ' fails once the table under its current cell is cleared.
+        ProfileEditor_DataGridView1.DataSource = Nothing
 
         Button2.Visible = True
         SplitContainer4.Panel2Collapsed = True

@@ -54,6 +54,12 @@ Partial Public Class PM_Main
         Dim objXmlReader As XmlReader = XmlReader.Create(userprofilepathXML, New XmlReaderSettings())
 
         CustomDS_Values.ReadXml(objXmlReader)
+        ' New profiles are typed into a blank row of the table, not into the grid's own new row:
+        ' Mono's grid and DataView double or drop the rows added there (its DataView reports such
+        ' a row as added again when it is committed) and then stop offering a new row. Button6
+        ' drops the blank row with the other rows that have no values.
+        CustomDS_Values.Tables(0).Rows.Add()
+        ProfileEditor_DataGridView1.AllowUserToAddRows = False
         dv = New DataView(CustomDS_Values.Tables(0))
         bs = New BindingSource
 
@@ -91,26 +97,27 @@ Partial Public Class PM_Main
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 
-        Try
-            ' Moving the current cell commits any cell still being edited, so that value is
-            ' included in the save. The Try covers a grid with no rows.
-            ProfileEditor_DataGridView1.CurrentCell = ProfileEditor_DataGridView1.Item(0, 0)
-        Catch ex As Exception
+        ' EndEdit commits the cell still being edited and the binding source's EndEdit its row, so
+        ' both are included in the save. The grid is then unbound before rows leave the table:
+        ' Mono's grid fails to move its current cell off such a row and then writes into the
+        ' wrong rows.
+        ProfileEditor_DataGridView1.EndEdit()
+        CType(ProfileEditor_DataGridView1.DataSource, BindingSource).EndEdit()
+        ProfileEditor_DataGridView1.DataSource = Nothing
 
-        End Try
 
-
-        ' Rows whose cells 3, 5 and 7 are all DBNull are dropped, whether or not cell 0 has a
-        ' value, because the two conditions below differ only in c1.
-        For Each row As DataGridViewRow In ProfileEditor_DataGridView1.Rows.Cast(Of DataGridViewRow).ToList()
-            Dim c1 As Boolean = Convert.IsDBNull(row.Cells(0).Value)
-            Dim c2 As Boolean = Convert.IsDBNull(row.Cells(3).Value)
-            Dim c3 As Boolean = Convert.IsDBNull(row.Cells(5).Value)
-            Dim c4 As Boolean = Convert.IsDBNull(row.Cells(7).Value)
+        ' Rows whose values 3, 5 and 7 are all DBNull are dropped from the table, whether or not
+        ' value 0 has a value, because the two conditions below differ only in c1. Select skips
+        ' the rows Button1 deleted.
+        For Each row As DataRow In CustomDS_Values.Tables(0).Select()
+            Dim c1 As Boolean = Convert.IsDBNull(row(0))
+            Dim c2 As Boolean = Convert.IsDBNull(row(3))
+            Dim c3 As Boolean = Convert.IsDBNull(row(5))
+            Dim c4 As Boolean = Convert.IsDBNull(row(7))
 
             If c1 And c2 And c3 And c4 Then
                 Try
-                    ProfileEditor_DataGridView1.Rows.Remove(row)
+                    CustomDS_Values.Tables(0).Rows.Remove(row)
                 Catch ex As Exception
 
                 End Try
@@ -119,7 +126,7 @@ Partial Public Class PM_Main
 
             If Not c1 And c2 And c3 And c4 Then
                 Try
-                    ProfileEditor_DataGridView1.Rows.Remove(row)
+                    CustomDS_Values.Tables(0).Rows.Remove(row)
                 Catch ex As Exception
                 End Try
 
@@ -158,9 +165,12 @@ Partial Public Class PM_Main
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            ' Removing fails when there is no current row, or when it is the uncommitted new row.
-            ' Either case is ignored.
-            ProfileEditor_DataGridView1.Rows.Remove(ProfileEditor_DataGridView1.CurrentRow)
+            ' The row's item is deleted from the bound table, as Mono's grid, on Rows.Remove, drops
+            ' only its own row. The current cell is cleared first: Mono's grid fails to move it off
+            ' a row leaving the table. Deleting fails when there is no current row, which is ignored.
+            Dim row As DataRowView = CType(ProfileEditor_DataGridView1.CurrentRow.DataBoundItem, DataRowView)
+            ProfileEditor_DataGridView1.CurrentCell = Nothing
+            row.Delete()
         Catch ex As Exception
         End Try
 
@@ -801,8 +811,8 @@ NextFile:
         textbox = TryCast(e.Control, TextBox)
 
         ' The grid reuses one editing TextBox for every cell. Without the RemoveHandler, the key
-        ' filter would stay attached and also apply to columns 0 and 4 onward.
-        If ProfileEditor_DataGridView1.CurrentCell.ColumnIndex = 1 Or ProfileEditor_DataGridView1.CurrentCell.ColumnIndex = 2 Or ProfileEditor_DataGridView1.CurrentCell.ColumnIndex = 3 Then
+        ' filter would stay attached and also apply to column 0, the name.
+        If ProfileEditor_DataGridView1.CurrentCell.ColumnIndex = 3 Or ProfileEditor_DataGridView1.CurrentCell.ColumnIndex = 5 Or ProfileEditor_DataGridView1.CurrentCell.ColumnIndex = 7 Then
             AddHandler textbox.KeyPress, AddressOf tx_KeyPress
         Else
             RemoveHandler textbox.KeyPress, AddressOf tx_KeyPress

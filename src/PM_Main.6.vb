@@ -26,6 +26,11 @@ Partial Public Class PM_Main
         Dim ColIndex As Integer = ProfileEditor_DataGridView1.Columns(e.ColumnIndex).Index
         Dim RowIndex As Integer = e.RowIndex
 
+        ' A value typed into the blank last row adds the next blank row below it.
+        If RowIndex = ProfileEditor_DataGridView1.Rows.Count - 1 AndAlso Not String.IsNullOrEmpty(ProfileEditor_DataGridView1.Rows(RowIndex).Cells(ColIndex).FormattedValue.ToString) Then
+            CustomDS_Values.Tables(0).Rows.Add()
+        End If
+
         ' Cell indices follow the element order written by CheckForCustomProfileXML. That order is
         ' 0 Name, 1 ResizeNo, then Enabled/Text pairs at 2-3, 4-5 and 6-7, then four "0"/"1" flag
         ' cells at 8 to 11. Reordering that schema shifts every index here.
@@ -457,17 +462,10 @@ Partial Public Class PM_Main
         End If
     End Sub
 
-    ' Add Dataset headers, Notes: Cannot change Column names after Xml Schema was created.
+    ' Notes: Cannot change Column names after Xml Schema was created.
     Private Sub SaveCustomProfiles()
-        ' Moving the current cell ends any pending cell edit before the write.
-        If (Not ProfileEditor_DataGridView1.Rows(ProfileEditor_DataGridView1.CurrentCell.RowIndex).IsNewRow) Then
-            ProfileEditor_DataGridView1.CurrentCell = ProfileEditor_DataGridView1(0, 0)
-        End If
-
-        ProfileEditor_DataGridView1.Columns(0).HeaderText = "Name"
-        ProfileEditor_DataGridView1.Columns(3).HeaderText = "TextBox5.Text"
-        ProfileEditor_DataGridView1.Columns(5).HeaderText = "TextBox6.Text"
-        ProfileEditor_DataGridView1.Columns(7).HeaderText = "ComboBox1.Text"
+        ' Button6_Click has already ended the edit and unbound the grid, so only the table is
+        ' written.
         ' WriteSchema keeps the schema inline, which is the same layout CheckForCustomProfileXML
         ' creates.
         CustomDS_Values.WriteXml(userprofilepathXML, XmlWriteMode.WriteSchema)

@@ -55,29 +55,59 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub ProfileEditorSavesACustomProfileThatThenAppearsInTheList()
+    Public Sub ProfileEditorSavesTypedProfilesDeletesOneAndOpensAgain()
         Dim main As CymeVel.PM_Main = StartMain()
-        main.Button2.PerformClick()
         Dim grid As DataGridView = main.ProfileEditor_DataGridView1
-        ' A blank profile row, then typed in as a user would (Mono's grid adds its new row twice).
-        CType(CType(grid.DataSource, BindingSource).DataSource, DataTable).Rows.Add()
-        EditCell(grid, 0, 0, "Square")
-        EditCell(grid, 0, 3, "640")
-        EditCell(grid, 0, 5, "640")
+        main.Button2.PerformClick()
+        ' Two profiles typed into the grid's last row, each cell left for the next as Tab does.
+        TypeCell(grid, grid.Rows.Count - 1, 0, "Wide")
+        TypeCell(grid, grid.CurrentCellAddress.Y, 3, "800")
+        TypeCell(grid, grid.Rows.Count - 1, 0, "Half")
+        TypeCell(grid, grid.CurrentCellAddress.Y, 7, "50")
         main.Button6.PerformClick()
 
-        Assert.Contains("Square", main.ComboBox3.Items.Cast(Of String)())
-        Assert.Contains("Square", File.ReadAllText(main.userprofilepathXML))
-        main.ComboBox3.SelectedItem = "Square"
-        Assert.Equal(1, main.ResizeByPixels)
-        Assert.Equal("640", main.TextBox5.Text)
+        Assert.Equal({"Wide", "Half"}, Profiles(main))
+        main.ComboBox3.SelectedItem = "Wide"
+        Assert.Equal(1, main.ResizeByPixelsWidth)
+        Assert.Equal("800", main.TextBox5.Text)
+        main.ComboBox3.SelectedItem = "Half"
+        Assert.Equal(1, main.ResizeByPercentage)
+        Assert.Equal("50", main.ComboBox1.Text)
+
+        main.Button2.PerformClick()
+        grid.CurrentCell = grid(0, 0)
+        main.Button1.PerformClick()
+        main.Button6.PerformClick()
+        main.Button2.PerformClick()
+        main.Button7.PerformClick()
+        Assert.Equal({"Half"}, Profiles(main))
+        Assert.DoesNotContain("Wide", main.ComboBox3.Items.Cast(Of String)())
     End Sub
 
-    ' Types a value into a cell of the grid, as a user would.
-    Private Shared Sub EditCell(grid As DataGridView, row As Integer, column As Integer, value As String)
-        grid.CurrentCell = grid.Rows(row).Cells(column)
+    <Fact>
+    Public Sub ProfileEditorTakesOnlyDigitsInTheSizeColumns()
+        Dim main As CymeVel.PM_Main = StartMain()
+        Dim grid As DataGridView = main.ProfileEditor_DataGridView1
+        main.Button2.PerformClick()
+        For Each column As Integer In {0, 3, 5, 7}
+            TypeCell(grid, 0, column, "")
+            Dim key As New KeyPressEventArgs("b"c)
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid.EditingControl, {key})
+            Assert.Equal(column <> 0, key.Handled)
+        Next
+    End Sub
+
+    ' Enters a cell of the grid and types into it; entering the next cell leaves it.
+    Private Shared Sub TypeCell(grid As DataGridView, row As Integer, column As Integer, value As String)
+        grid.CurrentCell = grid(column, row)
         grid.BeginEdit(True)
         grid.EditingControl.Text = value
-        grid.EndEdit()
     End Sub
+
+    ' The names of the profiles in CustomProfiles.xml, after checking that each holds its values.
+    Private Shared Function Profiles(main As CymeVel.PM_Main) As String()
+        Dim saved As IEnumerable(Of Xml.Linq.XElement) = Xml.Linq.XElement.Load(main.userprofilepathXML).Elements("Profile")
+        Assert.All(saved, Sub(p) Assert.True(p.Elements().Count() >= 10))
+        Return saved.Select(Function(p) CStr(p.Element("Name"))).ToArray()
+    End Function
 End Class
