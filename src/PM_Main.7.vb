@@ -501,9 +501,6 @@ Partial Public Class PM_Main
     End Sub
     Public Sub GetListThread1()
         GetList()
-        ' One search per extension lists a .tif twice (".TIF" is found in ".TIFF"), so the count
-        ' is taken without duplicates, as Button5_Click converts them.
-        RemoveDuplicates(FileListArray)
         PictureBox7.Visible = False
         Try
 
@@ -570,6 +567,9 @@ Partial Public Class PM_Main
             Catch ex2 As Exception
             End Try
         End If
+        ' One search per extension lists a .tif twice (".TIF" is found in ".TIFF"), so the list,
+        ' and the count shown from it, keeps each file once, as Button5_Click converts them.
+        RemoveDuplicates(FileListArray)
         thread_pb7.Abort()
     End Sub
     Public Sub CopyDirStructure(ByVal Source As String, ByVal Target As String)
