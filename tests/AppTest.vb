@@ -41,9 +41,13 @@ Public MustInherit Class AppTest
     ' Types a folder into the Convert tab's input box and waits for its listing.
     Protected Shared Sub TypeFolder(main As CymeVel.PM_Main, folder As String)
         main.TextBox1.Text = folder
-        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-            Invoke(main.TextBox1, {New KeyEventArgs(Keys.End)})
+        Raise(main.TextBox1, "OnKeyUp", New KeyEventArgs(Keys.End))
         Settle(main)
+    End Sub
+
+    ' Raises one of a control's events as Windows Forms does, through its protected On... method.
+    Protected Shared Sub Raise(target As Control, onEvent As String, e As EventArgs)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
     ' Lets the listing thread the program started finish, answering its calls to the window.

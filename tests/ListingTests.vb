@@ -39,8 +39,7 @@ Public Class ListingTests
         Assert.False(main.Visible)
 
         Dim drop As New DataObject(DataFormats.FileDrop, {Path.Combine(Root, "drop")})
-        Answering(Sub() GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                      Invoke(qc.PictureBox1, {New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)}))
+        Answering(Sub() Raise(qc.PictureBox1, "OnDragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)))
 
         Using b As New Bitmap(Path.Combine(Root, "qc", "drop", "top.jpg"))
             Assert.Equal(New Size(20, 15), b.Size)

@@ -27,7 +27,7 @@ Public Class StartTests
         Dim main As CymeVel.PM_Main = StartMain()
         Dim clicked As Control() = {main.About_Label2, main.About_Label3, main.About_Label4, main.PictureBox23, main.PictureBox32, main.PictureBox22}
         For i As Integer = 1 To clicked.Length
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(clicked(i - 1), {EventArgs.Empty})
+            Raise(clicked(i - 1), "OnClick", EventArgs.Empty)
             For wait As Integer = 1 To 100
                 If File.Exists(log) AndAlso File.ReadAllLines(log).Length = i Then Exit For
                 Threading.Thread.Sleep(50)
@@ -118,8 +118,7 @@ Public Class StartTests
                                    t.Stop()
                                    Dim main As CymeVel.PM_Main = CymeVel.My.MyProject.Forms.PM_Main
                                    main.UpdateForm_CheckBox1.Checked = True
-                                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                                       Invoke(main.PictureBox2, {EventArgs.Empty})
+                                   Raise(main.PictureBox2, "OnClick", EventArgs.Empty)
                                End Sub
             t.Start()
             CymeVel.My.MyProject.Application.Run({})
@@ -136,7 +135,7 @@ Public Class StartTests
         For Each column As Integer In {0, 3, 5, 7}
             TypeCell(grid, 0, column, "")
             Dim key As New KeyPressEventArgs("b"c)
-            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid.EditingControl, {key})
+            Raise(grid.EditingControl, "OnKeyPress", key)
             Assert.Equal(column <> 0, key.Handled)
         Next
     End Sub
