@@ -247,12 +247,10 @@ Restart:
                             'Split DateTime Int parts
                             Dim ex_argu() As String = ex_dt.Split(":")
 
-                            ' Colons become "dd/mm/yyyy hh:mm:ss" so that CDate can parse the
-                            ' value. CDate reads it using the current culture's date order.
-                            ex_dt = ex_argu(0) & "/" & ex_argu(1) & "/" & ex_argu(2) & " " & ex_argu(3) & ":" & ex_argu(4) & ":" & ex_argu(5)
-
+                            ' The date is built from the parts in the documented order, day first,
+                            ' whatever the current culture's date order.
                             'datetime
-                            cmdline_ExDateTime = CDate(ex_dt)
+                            cmdline_ExDateTime = New Date(ex_argu(2), ex_argu(1), ex_argu(0), ex_argu(3), ex_argu(4), ex_argu(5))
                             DebugOnly = 0
 
                         ElseIf InStr(UCase(arg), "/C=") <> 0 Then 'check for a req to batch convert image

@@ -299,6 +299,9 @@ Partial Public Class PM_Main
                 End If
 
                 Dim sure As Imaging.ImageFormat = img.RawFormat 'This is needed to prevent an occasional formatexception on memorystream. do NOT remove.
+                ' libgdiplus aborts or throws when an image read from a stream (a TIFF, a palette
+                ' image) is saved as TIFF; a copy of it saves.
+                If Imaging.ImageFormat.Tiff.Equals(imgFormat) Then img = New Bitmap(img)
                 If QuickConvert.imgquickconvert = 0 Then
                     ' A copy, since ToFile disposes img while the preview still shows it.
                     If ShowImgPreview = True Then Processing.PictureBox3.Image = New Bitmap(img)

@@ -86,6 +86,8 @@ Public MustInherit Class AppTest
             Select Case LCase(Path.GetExtension(file))
                 Case ".png" : b.Save(file, ImageFormat.Png)
                 Case ".bmp" : b.Save(file, ImageFormat.Bmp)
+                Case ".tif" : b.Save(file, ImageFormat.Tiff)
+                Case ".gif" : b.Save(file, ImageFormat.Gif)
                 Case Else : b.Save(file, ImageFormat.Jpeg)
             End Select
         End Using

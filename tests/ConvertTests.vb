@@ -192,6 +192,19 @@ Public Class ConvertTests
         Assert.Equal({Path.Combine(OutDir, "a.tif")}, main.FileListArrayToNewPath.Select(Function(f) f.Replace("\", "/")))
     End Sub
 
+    <Fact>
+    Public Sub NoResizeWritesTiffAndPaletteInputsAsTiff()
+        ' Encoded as TIFF just as they were read, these end the program or give an empty file.
+        MakeImage("in/a.tif", 16, 8, Color.Red)
+        MakeImage("in/b.gif", 16, 8, Color.Blue)
+
+        Dim p As Process = RunProgram("/IN=" & InDir & ";", "/OUT=" & OutDir & ";", "/CONVERT:NO;", "/C=TIF;")
+
+        Assert.Equal(0, p.ExitCode)
+        Assert.Equal(New Size(16, 8), SizeOf(Path.Combine(OutDir, "a.tif")))
+        Assert.Equal(New Size(16, 8), SizeOf(Path.Combine(OutDir, "b.tif")))
+    End Sub
+
     ' An uncompressed 2 x 1 true-colour TGA, stored top row first: a red and a green pixel.
     Private Sub MakeTga()
         Directory.CreateDirectory(InDir)

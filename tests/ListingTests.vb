@@ -100,6 +100,14 @@ Public Class ListingTests
     End Sub
 
     <Fact>
+    Public Sub ADateOptionIsReadDayFirst()
+        File.SetLastWriteTime(MakeImage("in/old.jpg", 8, 8, Color.Red), New DateTime(2022, 6, 1))
+        File.SetLastWriteTime(MakeImage("in/new.jpg", 8, 8, Color.Red), New DateTime(2022, 6, 20))
+        RunProgram("/IN=" & InDir & ";", "/OUT=" & OutDir & ";", "/CONVERT:NO;", "/DT=13:06:2022:00:00:00;")
+        Assert.Equal({"new.jpg"}, Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)))
+    End Sub
+
+    <Fact>
     Public Sub AnUnknownOptionShowsTheUsageMessageAndExits()
         Dim main As CymeVel.PM_Main = Nothing
         Answering(Sub() main = StartMain("/BOGUS"))
