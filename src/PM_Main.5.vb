@@ -80,6 +80,12 @@ Partial Public Class PM_Main
         ProfileEditor_DataGridView1.Columns(9).Visible = False
         ProfileEditor_DataGridView1.Columns(10).Visible = False
         ProfileEditor_DataGridView1.Columns(11).Visible = False
+        ' The hidden columns are moved after the shown ones in display order: Mono's grid counts
+        ' hidden columns between shown ones when Tab and Shift+Tab move the current cell and when
+        ' it scrolls that cell into view, and so scrolled the name column out of reach.
+        For Each hidden As Integer In {1, 2, 4, 6, 8, 9, 10, 11}
+            ProfileEditor_DataGridView1.Columns(hidden).DisplayIndex = ProfileEditor_DataGridView1.Columns.Count - 1
+        Next
 
         ProfileEditor_DataGridView1.Columns(0).HeaderText = ProfileEditor_Cl1
         ProfileEditor_DataGridView1.Columns(3).HeaderText = ProfileEditor_Cl2
@@ -106,14 +112,15 @@ Partial Public Class PM_Main
         ProfileEditor_DataGridView1.DataSource = Nothing
 
 
-        ' Rows whose values 3, 5 and 7 are all DBNull are dropped from the table, whether or not
-        ' value 0 has a value, because the two conditions below differ only in c1. Select skips
-        ' the rows Button1 deleted.
+        ' Rows whose values 3, 5 and 7 are all empty are dropped from the table, whether or not
+        ' value 0 has a value, because the two conditions below differ only in c1. A value is
+        ' empty when DBNull or, as an edit begun in an empty cell commits it, an empty string.
+        ' Select skips the rows Button1 deleted.
         For Each row As DataRow In CustomDS_Values.Tables(0).Select()
             Dim c1 As Boolean = Convert.IsDBNull(row(0))
-            Dim c2 As Boolean = Convert.IsDBNull(row(3))
-            Dim c3 As Boolean = Convert.IsDBNull(row(5))
-            Dim c4 As Boolean = Convert.IsDBNull(row(7))
+            Dim c2 As Boolean = row(3).ToString = ""
+            Dim c3 As Boolean = row(5).ToString = ""
+            Dim c4 As Boolean = row(7).ToString = ""
 
             If c1 And c2 And c3 And c4 Then
                 Try
@@ -165,9 +172,12 @@ Partial Public Class PM_Main
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            ' The row's item is deleted from the bound table, as Mono's grid, on Rows.Remove, drops
-            ' only its own row. The current cell is cleared first: Mono's grid fails to move it off
-            ' a row leaving the table. Deleting fails when there is no current row, which is ignored.
+            ' A row picked by its header is made current first, as that click does on Windows:
+            ' Mono's grid only selects it. The row's item is deleted from the bound table, as
+            ' Mono's grid, on Rows.Remove, drops only its own row. The current cell is cleared
+            ' first: Mono's grid fails to move it off a row leaving the table. Deleting fails when
+            ' there is no current row, which is ignored.
+            If ProfileEditor_DataGridView1.SelectedRows.Count > 0 Then ProfileEditor_DataGridView1.CurrentCell = ProfileEditor_DataGridView1.SelectedRows(0).Cells(0)
             Dim row As DataRowView = CType(ProfileEditor_DataGridView1.CurrentRow.DataBoundItem, DataRowView)
             ProfileEditor_DataGridView1.CurrentCell = Nothing
             row.Delete()

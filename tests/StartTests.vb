@@ -84,11 +84,19 @@ Public Class StartTests
         Dim main As CymeVel.PM_Main = StartMain()
         Dim grid As DataGridView = main.ProfileEditor_DataGridView1
         main.Button2.PerformClick()
-        ' Two profiles typed into the grid's last row, each cell left for the next as Tab does.
+        ' Two profiles typed into the grid's last row with the keys: Tab and Shift+Tab between
+        ' cells, and Enter after each, which begins an edit in the blank row below.
         TypeCell(grid, grid.Rows.Count - 1, 0, "Wide")
-        TypeCell(grid, grid.CurrentCellAddress.Y, 3, "800")
-        TypeCell(grid, grid.Rows.Count - 1, 0, "Half")
-        TypeCell(grid, grid.CurrentCellAddress.Y, 7, "50")
+        Press(grid, Keys.Tab)
+        grid.EditingControl.Text = "800"
+        Press(grid, Keys.Enter)
+        Press(grid, Keys.Shift Or Keys.Tab)
+        grid.EditingControl.Text = "Half"
+        For i As Integer = 1 To 3
+            Press(grid, Keys.Tab)
+        Next
+        grid.EditingControl.Text = "50"
+        Press(grid, Keys.Enter)
         main.Button6.PerformClick()
 
         Assert.Equal({"Wide", "Half"}, Profiles(main))
@@ -100,7 +108,11 @@ Public Class StartTests
         Assert.Equal("50", main.ComboBox1.Text)
 
         main.Button2.PerformClick()
-        grid.CurrentCell = grid(0, 0)
+        ' Half's cell is current, and Wide is picked by a click on its row header.
+        grid.CurrentCell = grid(0, 1)
+        Dim header As New MouseEventArgs(MouseButtons.Left, 1, 5, grid.ColumnHeadersHeight + grid.Rows(0).Height \ 2, 0)
+        Raise(grid, "OnMouseDown", header)
+        Raise(grid, "OnMouseUp", header)
         main.Button1.PerformClick()
         main.Button6.PerformClick()
         main.Button2.PerformClick()
@@ -145,6 +157,11 @@ Public Class StartTests
         grid.CurrentCell = grid(column, row)
         grid.BeginEdit(True)
         grid.EditingControl.Text = value
+    End Sub
+
+    ' Presses a key in the grid, as its editing box hands Tab and Enter on to it.
+    Private Shared Sub Press(grid As DataGridView, key As Keys)
+        Raise(grid, "OnKeyDown", New KeyEventArgs(key))
     End Sub
 
     ' The names of the profiles in CustomProfiles.xml, after checking that each holds its values.
