@@ -23,10 +23,10 @@ Partial Public Class Form1
     Private Shared Function CreateFile(p0 As String, <MarshalAs(UnmanagedType.U4)> p1 As IO.FileAccess, <MarshalAs(UnmanagedType.U4)> p2 As IO.FileShare, p3 As IntPtr, <MarshalAs(UnmanagedType.U4)> p4 As IO.FileMode, p5 As Integer, p6 As IntPtr) As SafeFileHandle
     End Function
     <DllImport("kernel32.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function ReadFile(p0 As IntPtr, p1 As IntPtr, p2 As Integer, ByRef p3 As Integer, ByRef p4 As Overlapped) As Integer
+    Private Shared Function ReadFile(p0 As IntPtr, p1 As IntPtr, p2 As Integer, ByRef p3 As Integer, ByVal p4 As IntPtr) As Integer
     End Function
     <DllImport("shlwapi.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function PathMatchSpec(p0 As String, p1 As String) As Long
+    Private Shared Function PathMatchSpec(p0 As String, p1 As String) As Boolean
     End Function
     <DllImport("kernel32.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
     Private Shared Function CreateDirectory(p0 As String, ByRef p1 As SECURITY_ATTRIBUTES) As Boolean
@@ -130,7 +130,7 @@ Partial Public Class Form1
                     Dim seperator() As String = arglist.Split(";"c)
                     For Each item As String In seperator
                         If InStr(1, item, ChrW(34)) Then
-                            item = LTrim(item)
+                            item = LTrim(item).TrimStart(ChrW(34))
                         End If
                         ' First match wins. InStr looks for a substring, so an item that carries
                         ' several markers is handled by the earliest branch. Reordering these
@@ -161,12 +161,12 @@ Partial Public Class Form1
                             Dim seperator2() As String = sizeArg.Split("@"c)
                             If InStr(UCase(seperator2(0)), ChrW(1278)) Then
                                 cmdline_ExImgW = seperator2(0).Replace(ChrW(1278), String.Empty)
-                            ElseIf InStr(UCase(seperator2(1)), ChrW(1278)) Then
+                            ElseIf seperator2.Length > 1 AndAlso InStr(UCase(seperator2(1)), ChrW(1278)) Then
                                 cmdline_ExImgW = seperator2(1).Replace(ChrW(1278), String.Empty)
                             End If
                             If InStr(UCase(seperator2(0)), ChrW(1280)) Then
                                 cmdline_ExImgH = seperator2(0).Replace(ChrW(1280), String.Empty)
-                            ElseIf InStr(UCase(seperator2(1)), ChrW(1280)) Then
+                            ElseIf seperator2.Length > 1 AndAlso InStr(UCase(seperator2(1)), ChrW(1280)) Then
                                 cmdline_ExImgH = seperator2(1).Replace(ChrW(1280), String.Empty)
                             End If
                         ElseIf InStr(UCase(item), ChrW(1281)) Then
@@ -185,12 +185,12 @@ Partial Public Class Form1
                                 Dim seperator3() As String = profileSize.Split("@"c)
                                 If InStr(UCase(seperator3(0)), ChrW(1278)) Then
                                     cmdline_Profile_W = seperator3(0).Replace(ChrW(1278), String.Empty)
-                                ElseIf InStr(UCase(seperator3(1)), ChrW(1278)) Then
+                                ElseIf seperator3.Length > 1 AndAlso InStr(UCase(seperator3(1)), ChrW(1278)) Then
                                     cmdline_Profile_W = seperator3(1).Replace(ChrW(1278), String.Empty)
                                 End If
                                 If InStr(UCase(seperator3(0)), ChrW(1280)) Then
                                     cmdline_Profile_H = seperator3(0).Replace(ChrW(1280), String.Empty)
-                                ElseIf InStr(UCase(seperator3(1)), ChrW(1280)) Then
+                                ElseIf seperator3.Length > 1 AndAlso InStr(UCase(seperator3(1)), ChrW(1280)) Then
                                     cmdline_Profile_H = seperator3(1).Replace(ChrW(1280), String.Empty)
                                 End If
                             ElseIf InStr(UCase(profileArg), ChrW(1290)) Then

@@ -33,11 +33,11 @@ Partial Public Class Form1
     End Function
 
     <DllImport("kernel32.dll", EntryPoint:="ReadFile", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function ReadFile(ByVal hFile As IntPtr, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByRef lpOverlapped As Overlapped) As Integer
+    Private Shared Function ReadFile(ByVal hFile As IntPtr, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As IntPtr) As Integer
     End Function
 
     <DllImport("shlwapi.dll", EntryPoint:="PathMatchSpec", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function PathMatchSpec(ByVal pszFile As String, ByVal pszSpec As String) As Long
+    Private Shared Function PathMatchSpec(ByVal pszFile As String, ByVal pszSpec As String) As Boolean
     End Function
 
     <DllImport("kernel32.dll", EntryPoint:="CreateDirectory", CharSet:=CharSet.Unicode, SetLastError:=True)>
@@ -319,6 +319,7 @@ Partial Public Class Form1
             e.Graphics.FillRectangle(Brushes.White, e.Bounds.Left + 30, e.Bounds.Top, 125, ImageList2.ImageSize.Height)
             e.Graphics.DrawString(ImageList2.Images.Keys.Item(e.Index).ToString, myFont, Brushes.Black, e.Bounds.Left + 30, e.Bounds.Top)
         End If
+        myFont.Dispose()
 
 
     End Sub
@@ -373,9 +374,9 @@ Partial Public Class Form1
         My.Settings.ProfileInUse = ComboBox1.SelectedIndex
         My.Settings.Save()
 
-        ' This saves the profile index on each edit. Here index 0 does not enable the start
-        ' button.
-        If IsImagePresent(TextBox1.Text) = True And ComboBox1.SelectedIndex > 0 Then
+        ' This saves the profile index on each edit. As elsewhere, any selected profile, index 0
+        ' included, enables the start button.
+        If IsImagePresent(TextBox1.Text) = True And ComboBox1.SelectedIndex >= 0 Then
             btnstartconversion.Enabled = True
         Else
             btnstartconversion.Enabled = False
@@ -423,7 +424,7 @@ Partial Public Class Form1
         appinputfoldername = AppFolders(0)
         ' UCase makes the match case-insensitive. Typing the app's own img folder leaves the
         ' current list as it is.
-        If UCase(TextBox2.Text) = UCase(appinputfoldername) & "\img" Or UCase(TextBox2.Text) = UCase(appinputfoldername) & "\IMG\img" Then
+        If UCase(TextBox2.Text) = UCase(appinputfoldername & "\img") Or UCase(TextBox2.Text) = UCase(appinputfoldername & "\IMG\img") Then
             Exit Sub
 
         Else
@@ -787,7 +788,7 @@ Partial Public Class Form1
             Threading.Thread.Sleep(1000)
 
             If taskPercentage = 60 Then
-                taskPercentage = 1
+                taskPercentage = 0
             End If
             taskPercentage += 1
 

@@ -46,7 +46,7 @@ Partial Public Class Form1
 
     '===============================================================================
     Private Declare Unicode Function CreateDirectory Lib "kernel32" Alias "CreateDirectory" (ByVal path As String, ByRef p As SECURITY_ATTRIBUTES) As Boolean
-    Private Declare Unicode Function PathMatchSpec Lib "shlwapi.dll" Alias "PathMatchSpec" (ByVal pszFileParam As String, ByVal pszSpec As String) As Long
+    Private Declare Unicode Function PathMatchSpec Lib "shlwapi.dll" Alias "PathMatchSpec" (ByVal pszFileParam As String, ByVal pszSpec As String) As Boolean
 
     ''' <summary>
     ''' Holds the search settings shared by every level of the recursive GetList.
@@ -74,7 +74,7 @@ Partial Public Class Form1
     End Function
 
     <DllImport("kernel32.dll", SetLastError:=True, CharSet:=CharSet.Unicode)> _
-       Private Shared Function ReadFile(ByVal p0 As IntPtr, ByVal p1 As IntPtr, ByVal p2 As Integer, ByRef p3 As Integer, ByRef p4 As Overlapped) As Integer
+       Private Shared Function ReadFile(ByVal p0 As IntPtr, ByVal p1 As IntPtr, ByVal p2 As Integer, ByRef p3 As Integer, ByVal p4 As IntPtr) As Integer
     End Function
 
     Sub FromFile(ByVal filename As String)
@@ -107,6 +107,7 @@ Partial Public Class Form1
                     gr.DrawImage(tempimg, 0, 0, tempimg.Width, tempimg.Height)
                     Dim ms As New MemoryStream()
                     bm.Save(ms, ImageFormat)
+                    gr.Dispose() : bm.Dispose() : tempimg.Dispose()
                     ' load the memory object into image object for display
                     img = Image.FromStream(ms)
                     IsWMF = 1
@@ -115,7 +116,8 @@ Partial Public Class Form1
                     Try
                         img = Bitmap.FromStream(New MemoryStream(ImageData))
                     Catch ee As Exception
-
+                        ErrBinding = 1
+                        Exit Sub
                     End Try
                 End If
 
@@ -135,6 +137,7 @@ Partial Public Class Form1
                 Exit Sub
             End Try
         Catch ex As Exception
+            ErrBinding = 1
             Exit Sub
         End Try
 
@@ -239,11 +242,12 @@ Partial Public Class Form1
                 ' The image is first encoded in ImageFormat, then decoded by FreeImage so it can
                 ' write the TIFF with its own options; FreeImage writes to filename directly,
                 ' without the long-path prefix.
+                ms.Position = 0
                 Dim tiffDib As FIBITMAP = FreeImage.LoadFromStream(ms)
                 If LCase(TiffCompSel.TIF_Enc_Comp) = "lzw" Then
-                    FreeImage.Save(FREE_IMAGE_FORMAT.FIF_TIFF, tiffDib, filename, FREE_IMAGE_SAVE_FLAGS.TIFF_NONE)
-                ElseIf LCase(TiffCompSel.TIF_Enc_Comp) = "deflate" Then
                     FreeImage.Save(FREE_IMAGE_FORMAT.FIF_TIFF, tiffDib, filename, FREE_IMAGE_SAVE_FLAGS.TIFF_LZW)
+                ElseIf LCase(TiffCompSel.TIF_Enc_Comp) = "deflate" Then
+                    FreeImage.Save(FREE_IMAGE_FORMAT.FIF_TIFF, tiffDib, filename, FREE_IMAGE_SAVE_FLAGS.TIFF_DEFLATE)
                 End If
                 ' Unload frees the native bitmap; SetNull clears the handle so it is not used
                 ' again.
@@ -257,6 +261,11 @@ Partial Public Class Form1
                 img.Dispose()
             End If
         Catch ex As Exception
+            ' Nothing is written when the image could not be encoded or saved.
+            If cmdline_SupressMsgs = False Then
+                MsgBox(Form1_msg15, MsgBoxStyle.Exclamation, MsgBoxTitle)
+            End If
+            GoTo DisposeStreams
         End Try
 
         If Not SavedAsTiff Then
@@ -277,6 +286,7 @@ Partial Public Class Form1
             End Try
         End If
 
+DisposeStreams:
         ms.Dispose()
         img.Dispose()
         ms.Dispose()
@@ -300,12 +310,14 @@ Partial Public Class Form1
             ' Aspect ratio is not kept.
             If img.Size.Width > img.Size.Height Or img.Size.Width = img.Size.Height Then
                 Try
-                    img = New Bitmap(img, New Size(SetPixelW, SetPixelH))
+                    Dim resized As Image = New Bitmap(img, New Size(SetPixelW, SetPixelH))
+                    img.Dispose() : img = resized
                 Catch ex As Exception
                 End Try
             Else
                 Try
-                    img = New Bitmap(img, New Size(SetPixelH, SetPixelW))
+                    Dim resized As Image = New Bitmap(img, New Size(SetPixelH, SetPixelW))
+                    img.Dispose() : img = resized
                 Catch ex As Exception
                 End Try
             End If
@@ -319,7 +331,8 @@ Partial Public Class Form1
             ' 4000/3000*600 = 800.
             CalculatedImageWidth = img.Size.Width / img.Size.Height * SetPixelH
             Try
-                img = New Bitmap(img, New Size(Convert.ToInt32(Math.Round(CalculatedImageWidth, 0)), SetPixelH))
+                Dim resized As Image = New Bitmap(img, New Size(Convert.ToInt32(Math.Round(CalculatedImageWidth, 0)), SetPixelH))
+                img.Dispose() : img = resized
             Catch ex As Exception
             End Try
         End If
@@ -328,7 +341,8 @@ Partial Public Class Form1
             ' 4000x3000 with W=800 gives 3000/4000*800 = 600.
             CalculatedImageHeight = img.Size.Height / img.Size.Width * SetPixelW
             Try
-                img = New Bitmap(img, New Size(SetPixelW, Convert.ToInt32(Math.Round(CalculatedImageHeight, 0))))
+                Dim resized As Image = New Bitmap(img, New Size(SetPixelW, Convert.ToInt32(Math.Round(CalculatedImageHeight, 0))))
+                img.Dispose() : img = resized
             Catch ex As Exception
             End Try
         End If
@@ -337,9 +351,10 @@ Partial Public Class Form1
             Try
                 ' Factor 0.5 on 4000x3000 gives 2000x1500; fractional sizes are rounded to even
                 ' when converted to Integer.
-                img = New Bitmap(img, _
+                Dim resized As Image = New Bitmap(img, _
                             New Drawing.Size((img.Size.Width * factor), _
                                 (img.Size.Height * factor))) 'To scale the image.
+                img.Dispose() : img = resized
             Catch ex As Exception
                 Dim errMsgtxt = ex.Message
                 ' Both flags stay 1 until a caller resets them.
@@ -459,14 +474,15 @@ Partial Public Class Form1
         Counter = 0
 
         If tmpFolderName.StartsWith("\\") Or tmpFolderName.StartsWith("\") Then
+            ' The listed paths keep the folder as given; only the search drops one leading
+            ' backslash, so "\\server\share\" gives "\\?\UNC\server\share\*.*" below.
+            Dim searchFolderName As String = tmpFolderName
             If tmpFolderName.StartsWith("\\") Then
-                ' One leading backslash is dropped so "\\server\share\" becomes "\server\share\",
-                ' giving "\\?\UNC\server\share\*.*" below.
-                tmpFolderName = tmpFolderName.Remove(0, 1)
+                searchFolderName = tmpFolderName.Remove(0, 1)
             End If
             ' The folder must end with "\" because "*.*" is appended directly; AppendDirSep
             ' ensures this for the first call.
-            FindHandle = FindFirstFile("\\?\UNC" & tmpFolderName & "*.*", wfd)
+            FindHandle = FindFirstFile("\\?\UNC" & searchFolderName & "*.*", wfd)
         Else
             FindHandle = FindFirstFile("\\?\" & tmpFolderName & "*.*", wfd)
         End If
@@ -509,6 +525,7 @@ Partial Public Class Form1
                 Application.DoEvents()
 
             Loop Until FindNextFile(FindHandle, wfd) = False
+            FindClose(FindHandle)
             Application.DoEvents()
 
         End If ' If FindHandle = -1
@@ -551,6 +568,7 @@ Partial Public Class Form1
         Dim tmp As Boolean
         ' True only when a match was found and it is a directory.
         tmp = (FindHandle <> -1) And (wfd.dwFileAttributes And IO.FileAttributes.Directory)
+        If FindHandle <> -1 Then FindClose(FindHandle)
         Return tmp
 
     End Function
@@ -686,13 +704,13 @@ Partial Public Class Form1
         ElseIf fileSize.ToString.Length = 6 Then
             fileSize = fileSize / 1024
         ElseIf fileSize.ToString.Length = 7 Then
-            fileSize = (fileSize / 1024) / 1024 / 1024
+            fileSize = (fileSize / 1024) / 1024
         ElseIf fileSize.ToString.Length = 8 Then
-            fileSize = (fileSize / 1024) / 1024 / 1024
+            fileSize = (fileSize / 1024) / 1024
         ElseIf fileSize.ToString.Length = 9 Then
-            fileSize = (fileSize / 1024) / 1024 / 1024
+            fileSize = (fileSize / 1024) / 1024
         ElseIf fileSize.ToString.Length = 10 Then
-            fileSize = ((fileSize / 1024) / 1024) / 1024 / 1024
+            fileSize = ((fileSize / 1024) / 1024) / 1024
         Else
             Return Nothing
         End If

@@ -479,7 +479,7 @@ Partial Public Class Form1
     End Function
 
     <DllImport("kernel32", EntryPoint:="FindClose", CharSet:=CharSet.Unicode)> _
-    Public Shared Function FindClose(ByVal hFindFile As Long) As Long
+    Public Shared Function FindClose(ByVal hFindFile As IntPtr) As Boolean
     End Function
 
     ''' <summary>
@@ -495,15 +495,15 @@ Partial Public Class Form1
     ''' the call. A nonzero result with zero bytes read means end of file on a synchronous handle.
     ''' </summary>
     <DllImport("kernel32.dll", EntryPoint:="ReadFile", CharSet:=CharSet.Unicode, SetLastError:=True)> _
-    Private Shared Function ReadFile(ByVal hFile As IntPtr, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByRef lpOverlapped As System.Threading.Overlapped) As Integer
+    Private Shared Function ReadFile(ByVal hFile As IntPtr, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As IntPtr) As Integer
     End Function
 
     ''' <summary>
-    ''' A nonzero result means the name matches the wildcard spec, for example "photo.jpg" against
+    ''' A True result means the name matches the wildcard spec, for example "photo.jpg" against
     ''' "*.jpg".
     ''' </summary>
     <DllImport("shlwapi.dll", EntryPoint:="PathMatchSpec", CharSet:=CharSet.Unicode, SetLastError:=True)> _
-    Private Shared Function PathMatchSpec(ByVal pszFile As String, ByVal pszSpec As String) As Long
+    Private Shared Function PathMatchSpec(ByVal pszFile As String, ByVal pszSpec As String) As Boolean
     End Function
 
     ''' <summary>
