@@ -131,7 +131,7 @@ Restart:
             If InStr(UCase(the_data), "/DIRECTORY=") <> 0 Then
 
                 Dim ReDirectory As String = the_data
-                cmdline_PathIn = ReDirectory.Replace("/DIRECTORY=", "").Trim()
+                cmdline_PathIn = Replace(ReDirectory, "/DIRECTORY=", "", Compare:=CompareMethod.Text).Trim()
                 TextBox1.Text = Path.GetFullPath(cmdline_PathIn)
                 ' /DIRECTORY= only prefills the folder. Resetting to 0 lets the window open as a
                 ' normal interactive session.
@@ -162,7 +162,7 @@ Restart:
                         If InStr(UCase(arg), "/IN=") <> 0 Then
 
                             Dim input_img As String = arg
-                            cmdline_PathIn = input_img.Replace("/IN=", "")
+                            cmdline_PathIn = Replace(input_img, "/IN=", "", Compare:=CompareMethod.Text)
                             TextBox1.Text = cmdline_PathIn
                             DebugOnly = 0
 
@@ -181,7 +181,7 @@ Restart:
                         ElseIf InStr(UCase(arg), "/OUT=") <> 0 Then
 
                             Dim out_img As String = arg
-                            cmdline_PathOut = out_img.Replace("/OUT=", "")
+                            cmdline_PathOut = Replace(out_img, "/OUT=", "", Compare:=CompareMethod.Text)
                             TextBox2.Text = cmdline_PathOut
                             DebugOnly = 0
 
@@ -208,7 +208,7 @@ Restart:
 
                             DebugOnly = 0
                             ' Get the items if the /Px is set
-                            Dim px_sizes As String = arg.Replace("/PX:", "")
+                            Dim px_sizes As String = Replace(arg, "/PX:", "", Compare:=CompareMethod.Text)
                             ' Extract each parameter ie. w and h
                             Dim px_argu() As String = px_sizes.Split("@")
 
@@ -216,25 +216,25 @@ Restart:
                             If InStr(UCase(px_argu(0)), "W=") <> 0 Then
                                 ' W and H may come in either order: "/PX:W=800@H=600" gives
                                 ' px_argu = {"W=800", "H=600"} and width "800".
-                                cmdline_ExImgW = px_argu(0).Replace("W=", "")
-                            ElseIf InStr(UCase(px_argu(1)), "W=") <> 0 Then
-                                cmdline_ExImgW = px_argu(1).Replace("W=", "")
+                                cmdline_ExImgW = Replace(px_argu(0), "W=", "", Compare:=CompareMethod.Text)
+                            ElseIf px_argu.Length > 1 AndAlso InStr(UCase(px_argu(1)), "W=") <> 0 Then
+                                cmdline_ExImgW = Replace(px_argu(1), "W=", "", Compare:=CompareMethod.Text)
                             End If
                             'Height
                             If InStr(UCase(px_argu(0)), "H=") <> 0 Then
-                                cmdline_ExImgH = px_argu(0).Replace("H=", "")
-                            ElseIf InStr(UCase(px_argu(1)), "H=") <> 0 Then
-                                cmdline_ExImgH = px_argu(1).Replace("H=", "")
+                                cmdline_ExImgH = Replace(px_argu(0), "H=", "", Compare:=CompareMethod.Text)
+                            ElseIf px_argu.Length > 1 AndAlso InStr(UCase(px_argu(1)), "H=") <> 0 Then
+                                cmdline_ExImgH = Replace(px_argu(1), "H=", "", Compare:=CompareMethod.Text)
                             End If
 
                         ElseIf InStr(UCase(arg), "/FS=") <> 0 Then
 
-                            cmdline_ExImgFS = arg.Replace("/FS=", "")
+                            cmdline_ExImgFS = Replace(arg, "/FS=", "", Compare:=CompareMethod.Text)
                             DebugOnly = 0
 
                         ElseIf InStr(UCase(arg), "/DT=") <> 0 Then 'Check time format
 
-                            Dim ex_dt As String = arg.Replace("/DT=", "")
+                            Dim ex_dt As String = Replace(arg, "/DT=", "", Compare:=CompareMethod.Text)
 
                             ' dd:mm:yyyy:hh:mm:ss is exactly 19 characters, so any other length is
                             ' rejected.
@@ -255,7 +255,7 @@ Restart:
 
                         ElseIf InStr(UCase(arg), "/C=") <> 0 Then 'check for a req to batch convert image
 
-                            cmdline_ConvertAllTo = arg.Replace("/C=", "")
+                            cmdline_ConvertAllTo = Replace(arg, "/C=", "", Compare:=CompareMethod.Text)
                             DebugOnly = 0
 
                         ElseIf InStr(UCase(arg), "/CONVERT:") <> 0 Then
@@ -266,7 +266,7 @@ Restart:
                             ' Check for single entry such as /CONVERT:P=0 etc.
                             If InStr(UCase(YouPdtMatch), "/CONVERT:P=") <> 0 Then
 
-                                Dim prof_single As String = YouPdtMatch.Replace("/CONVERT:P=", "")
+                                Dim prof_single As String = Replace(YouPdtMatch, "/CONVERT:P=", "", Compare:=CompareMethod.Text)
                                 ' P is 1-based. "/CONVERT:P=3" gives 3, which selects ComboBox1
                                 ' index 2 later.
                                 cmdline_Profile_P = CInt(prof_single)
@@ -275,31 +275,31 @@ Restart:
                             ElseIf (InStr(UCase(YouPdtMatch), "/CONVERT:W=") Or InStr(UCase(YouPdtMatch), "/CONVERT:H=")) <> 0 Then
 
                                 ' Get the items
-                                Dim sizes As String = YouPdtMatch.Replace("/CONVERT:", "")
+                                Dim sizes As String = Replace(YouPdtMatch, "/CONVERT:", "", Compare:=CompareMethod.Text)
                                 ' Extract each parameter ie. w and h
                                 Dim size_argu() As String = sizes.Split("@")
 
                                 'width
                                 If InStr(UCase(size_argu(0)), "W=") <> 0 Then
-                                    cmdline_Profile_W = size_argu(0).Replace("W=", "")
-                                ElseIf InStr(UCase(size_argu(1)), "W=") <> 0 Then
-                                    cmdline_Profile_W = size_argu(1).Replace("W=", "")
+                                    cmdline_Profile_W = Replace(size_argu(0), "W=", "", Compare:=CompareMethod.Text)
+                                ElseIf size_argu.Length > 1 AndAlso InStr(UCase(size_argu(1)), "W=") <> 0 Then
+                                    cmdline_Profile_W = Replace(size_argu(1), "W=", "", Compare:=CompareMethod.Text)
                                 End If
                                 'Height
                                 If InStr(UCase(size_argu(0)), "H=") <> 0 Then
-                                    cmdline_Profile_H = size_argu(0).Replace("H=", "")
-                                ElseIf InStr(UCase(size_argu(1)), "H=") <> 0 Then
-                                    cmdline_Profile_H = size_argu(1).Replace("H=", "")
+                                    cmdline_Profile_H = Replace(size_argu(0), "H=", "", Compare:=CompareMethod.Text)
+                                ElseIf size_argu.Length > 1 AndAlso InStr(UCase(size_argu(1)), "H=") <> 0 Then
+                                    cmdline_Profile_H = Replace(size_argu(1), "H=", "", Compare:=CompareMethod.Text)
                                 End If
 
                             ElseIf InStr(UCase(YouPdtMatch), "/CONVERT:MW=") <> 0 Then ' check for map width entry
 
-                                Dim prof_single As String = YouPdtMatch.Replace("/CONVERT:MW=", "")
+                                Dim prof_single As String = Replace(YouPdtMatch, "/CONVERT:MW=", "", Compare:=CompareMethod.Text)
                                 cmdline_Profile_MW = CInt(prof_single)
 
                             ElseIf InStr(UCase(YouPdtMatch), "/CONVERT:MH=") <> 0 Then ' check for map height entry
 
-                                Dim prof_single As String = YouPdtMatch.Replace("/CONVERT:MH=", "")
+                                Dim prof_single As String = Replace(YouPdtMatch, "/CONVERT:MH=", "", Compare:=CompareMethod.Text)
                                 cmdline_Profile_MH = CInt(prof_single)
 
                             ElseIf InStr(UCase(YouPdtMatch), "/CONVERT:NO") <> 0 Then ' check for no resize
@@ -672,10 +672,10 @@ ShowMainForm:
             If TestWorker.CancellationPending Then Exit Do
             TestWorker.ReportProgress(counter, "")
             Threading.Thread.Sleep(1000)
-            ' The counter resets on reaching 60, so it never exceeds 60. The loop therefore ends
-            ' only on cancellation.
+            ' After 60 the counter starts again at 1, so it never exceeds 60 and each minute has
+            ' 60 reports. The loop therefore ends only on cancellation.
             If counter = 60 Then
-                counter = 1
+                counter = 0
             End If
             counter += 1
             If counter > 60 Then Exit Do

@@ -66,7 +66,8 @@ Partial Public Class PM_Main
             Dim bytes(4095) As Byte
             currentbytes = UpdateEXEResponse.GetResponseStream.Read(bytes, 0, 4096)
             downloadedBytes += currentbytes
-            percentCompleted = Math.Round((downloadedBytes * 100.0) / BytesDownloaded)
+            ' A response without a length (-1) gives no percentage.
+            If BytesDownloaded > 0 Then percentCompleted = Math.Round((downloadedBytes * 100.0) / BytesDownloaded)
 
             Me.Invoke(c, New Object() {BytesDownloaded, downloadedBytes, percentCompleted, total})
 
@@ -134,7 +135,7 @@ Partial Public Class PM_Main
             If PPaths.Length = 2 Then
                 TextBox1.Text = PPaths(0).Replace("tb1=", "")
                 TextBox2.Text = PPaths(1).Replace("tb2=", "")
-            Else
+            ElseIf PPaths.Length = 1 Then
                 TextBox1.Text = PPaths(0).Replace("tb1=", "")
             End If
         End If
@@ -230,7 +231,7 @@ Partial Public Class PM_Main
         Dim online_temp As String
         Dim temp_split As String()
         Dim temp_split2 As String()
-
+        Dim Response As HttpWebResponse = Nothing, Response2 As HttpWebResponse = Nothing
 
         Try
 
@@ -252,8 +253,8 @@ Partial Public Class PM_Main
                 myWebRequest2.Proxy = MyWebProxy
             End If
 
-            Dim Response As HttpWebResponse = DirectCast(myWebRequest.GetResponse(), HttpWebResponse)
-            Dim Response2 As HttpWebResponse = DirectCast(myWebRequest2.GetResponse(), HttpWebResponse)
+            Response = DirectCast(myWebRequest.GetResponse(), HttpWebResponse)
+            Response2 = DirectCast(myWebRequest2.GetResponse(), HttpWebResponse)
             Dim myStreamReader As New StreamReader(Response.GetResponseStream(), Encoding.ASCII)
             Dim myStreamReader2 As New StreamReader(Response2.GetResponseStream(), Encoding.ASCII)
             online_temp = myStreamReader.ReadLine()
@@ -264,8 +265,8 @@ Partial Public Class PM_Main
 
             temp_split = Split(current_temp, ".")
             temp_split2 = Split(online_temp, ".")
-            current_version = CInt(temp_split(0) + temp_split(1) + temp_split(2) + temp_split(3))
-            online_version = CInt(temp_split2(0) + temp_split2(1) + temp_split2(2) + temp_split2(3))
+            current_version = New Version(temp_split(0) & "." & temp_split(1) & "." & temp_split(2) & "." & temp_split(3))
+            online_version = New Version(temp_split2(0) & "." & temp_split2(1) & "." & temp_split2(2) & "." & temp_split2(3))
 
             If current_version < online_version Then
                 UpdateForm_Label3.Text = UpdateForm_lb3_1
@@ -281,6 +282,10 @@ Partial Public Class PM_Main
 
         Catch ex As Exception
             MsgBox(UpdateForm_msg1, MsgBoxStyle.Exclamation, MsgBoxTitle)
+        Finally
+            ' Each connection goes back to the pool only once its response is closed.
+            If Response IsNot Nothing Then Response.Close()
+            If Response2 IsNot Nothing Then Response2.Close()
         End Try
         PictureBox7.Visible = False
 

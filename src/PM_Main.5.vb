@@ -211,6 +211,7 @@ Partial Public Class PM_Main
         Previous_Panel1.Enabled = False
         Processing.Label23.Text = "0"
         Processing.Label33.Text = "0"
+        Processing.Label_h.Text = "00" : Processing.Label_m.Text = "00" : Processing.Label_s.Text = "00"
         Processing.ProgressBar1.Maximum = FileListArray.Length
         Processing.ProgressBar1.Value = 0
         Processing.Button11.Visible = True
@@ -593,6 +594,7 @@ NextFile:
             e.Graphics.FillRectangle(Brushes.White, e.Bounds.Left + 30, e.Bounds.Top, 125, ImageList1.ImageSize.Height)
             e.Graphics.DrawString(ImageList1.Images.Keys(e.Index).ToString(), font, Brushes.Black, e.Bounds.Left + 30, e.Bounds.Top)
         End If
+        font.Dispose()
     End Sub
 
     Private Sub ComboBox4_MeasureItem(sender As Object, e As MeasureItemEventArgs) Handles ComboBox4.MeasureItem

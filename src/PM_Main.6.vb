@@ -359,6 +359,7 @@ Partial Public Class PM_Main
         ge.DrawImage(b, New Rectangle(0, 0, b.Width, b.Height), 0, 0, _
                     b.Width, b.Height, GraphicsUnit.Pixel, ia)
         ge.Save()
+        ia.Dispose()
     End Sub
 
     Sub SafeImageConvolution(image As Bitmap, fmat As ConvMatrix)
@@ -412,6 +413,7 @@ Partial Public Class PM_Main
 
             Next
         Next
+        ParseImage.Dispose()
     End Sub
 
     Sub Sharpen(image As Bitmap)
@@ -485,9 +487,13 @@ Partial Public Class PM_Main
         Try
             Dim img As Image
             Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
-            Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
-            img = Image.FromStream(response.GetResponseStream())
-            response.Close()
+            ' The image is read from a copy of the body, as GDI+ needs its stream for the image's
+            ' life and the response is closed, also when reading fails.
+            Dim data As New MemoryStream
+            Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+                response.GetResponseStream().CopyTo(data)
+            End Using
+            img = Image.FromStream(data)
             pb.SizeMode = PictureBoxSizeMode.StretchImage
             pb.Image = img
         Catch ex As Exception

@@ -501,6 +501,8 @@ Partial Public Class PM_Main
     End Sub
     Public Sub GetListThread1()
         GetList()
+        ' The indicator's call may still wait for this thread: it runs here, before the hide.
+        Application.DoEvents()
         PictureBox7.Visible = False
         Try
 
@@ -571,6 +573,7 @@ Partial Public Class PM_Main
         ' and the count shown from it, keeps each file once, as Button5_Click converts them.
         RemoveDuplicates(FileListArray)
         thread_pb7.Abort()
+        thread_pb7.Join()
     End Sub
     Public Sub CopyDirStructure(ByVal Source As String, ByVal Target As String)
 

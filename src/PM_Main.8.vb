@@ -64,6 +64,7 @@ Partial Public Class PM_Main
                     End If
                 End If
             Loop While FindNextFile(hFile, WFD)
+            FindClose(hFile)
             Application.DoEvents()
         End If
     End Sub
@@ -96,6 +97,7 @@ Partial Public Class PM_Main
         sFolder = UnQualifyPath(sFolder)
         hFile = FindFirstFile(sFolder, WFD)
         APIFolderExists = ((hFile <> -1) And (WFD.dwFileAttributes And FILE_ATTRIBUTE_DIRECTORY))
+        If hFile <> -1 Then FindClose(hFile)
     End Function
 
     Private Function UnQualifyPath(ByVal sFolder As String) As String
@@ -113,9 +115,9 @@ Partial Public Class PM_Main
         ' dot: for "a.b.JPG" InStrRev gives 4 and Substring(4) gives "JPG". A name without a dot
         ' yields the whole name.
         s = sFile.Substring(InStrRev(sFile, "."))
-        ' Comparison is case-insensitive, and the extension only has to appear after a dot
-        ' anywhere in the spec list.
-        c = InStr(1, UCase(sSpec), "." & UCase(s))
+        ' Comparison is case-insensitive, and the whole extension has to appear after a dot
+        ' anywhere in the spec list, ending where a spec entry ends (at ";" or the end).
+        c = InStr(1, UCase(sSpec) & ";", "." & UCase(s) & ";")
         If c > 0 Then
             MatchSpec = True
         Else
@@ -243,8 +245,9 @@ Partial Public Class PM_Main
     End Sub
 
     Sub SetImgFormat(ByVal filename As String)
-        ' This matches anywhere in the name, not only the extension, and the first branch wins, so
-        ' "a.png.jpg" becomes Jpeg. If no branch matches, imgFormat keeps its previous value.
+        ' Only the extension counts, so a folder such as "pics.jpg" does not make a PNG in it a
+        ' Jpeg. If no branch matches, imgFormat keeps its previous value.
+        filename = IO.Path.GetExtension(filename)
         If InStr(UCase(filename), ".JPG") > 0 Or InStr(UCase(filename), ".JPEG") > 0 Then
             imgFormat = Imaging.ImageFormat.Jpeg
         ElseIf InStr(UCase(filename), ".PNG") > 0 Then
@@ -284,6 +287,7 @@ Partial Public Class PM_Main
                     g.DrawImage(orgWMF, 0, 0, orgWMF.Width, orgWMF.Height)
                     Dim memStream As New MemoryStream
                     bmp.Save(memStream, imgFormat)
+                    g.Dispose() : bmp.Dispose() : orgWMF.Dispose()
                     ' GDI+ needs the source stream to stay open for the life of the image, so
                     ' memStream is not disposed here.
                     img = Bitmap.FromStream(memStream)
@@ -333,9 +337,12 @@ Partial Public Class PM_Main
         ' FileMode.Create overwrites an existing file.
         Dim h As SafeFileHandle = CreateFile(fileName, FileAccess.Write, FileShare.None, IntPtr.Zero, FileMode.Create, 0, IntPtr.Zero)
         Dim fs As New FileStream(h, FileAccess.Write)
-        fs.Write(dataToWrite, 0, dataToWrite.Length)
-        Try : fs.Close() : Catch ex As Exception : End Try
-        Try : h.Close() : Catch ex As Exception : End Try
+        Try
+            fs.Write(dataToWrite, 0, dataToWrite.Length)
+        Finally
+            Try : fs.Close() : Catch ex As Exception : End Try
+            Try : h.Close() : Catch ex As Exception : End Try
+        End Try
     End Sub
 
     Public Sub ReadDataToMemory(ByVal fileName As String)
@@ -392,6 +399,8 @@ Partial Public Class PM_Main
             ' writeToDisk branch below, which the GoTo skips, SimulationMode writes nothing and
             ' the written file is added to FileListArrayToNewPath.
             If InStr(LCase(filename), ".tif") Or InStr(LCase(filename), ".tiff") Then
+                ' FreeImage reads from the stream's position, which the encode left at the end.
+                s10.Position = 0
                 Dim siez As FreeImageAPI.FIBITMAP = FreeImageAPI.FreeImage.LoadFromStream(s10)
                 If SimulationMode = 0 Then
                     If LCase(My.Settings.TIF_Enc_Comp) = 0 Then
@@ -409,6 +418,9 @@ Partial Public Class PM_Main
                 img.Dispose()
             End If
         Catch ex As Exception
+            ' Nothing is written when the image could not be encoded or saved.
+            If cmdline_SupressMsgs = 0 Then WriteToErrorLog(filename, Form1_err2)
+            GoTo DisposeStreams
         End Try
 
         Try
@@ -459,13 +471,17 @@ DisposeStreams:
             ' follows orientation; e.g. W=800, H=600 turns a 3000x4000 photo into 600x800.
             If img.Size.Width > img.Size.Height Or img.Size.Width = img.Size.Height Then
                 Try
-                    img = New Bitmap(img, New Size(SetPixelW, SetPixelH))
+                    Dim resized As Image = New Bitmap(img, New Size(SetPixelW, SetPixelH))
+                    img.Dispose() : img = resized
                 Catch ex As Exception
+                    ImgSkipCnt = 1 : ImgSkipConvert = 1
                 End Try
             Else
                 Try
-                    img = New Bitmap(img, New Size(SetPixelH, SetPixelW))
+                    Dim resized As Image = New Bitmap(img, New Size(SetPixelH, SetPixelW))
+                    img.Dispose() : img = resized
                 Catch ex As Exception
+                    ImgSkipCnt = 1 : ImgSkipConvert = 1
                 End Try
             End If
         End If
@@ -478,8 +494,10 @@ DisposeStreams:
             Dim outputwidth As Decimal = img.Size.Width / img.Size.Height * SetPixelH
 
             Try
-                img = New Bitmap(img, New Size(outputwidth, SetPixelH))
+                Dim resized As Image = New Bitmap(img, New Size(outputwidth, SetPixelH))
+                img.Dispose() : img = resized
             Catch ex As Exception
+                ImgSkipCnt = 1 : ImgSkipConvert = 1
             End Try
         End If
 
@@ -489,20 +507,23 @@ DisposeStreams:
             ' 3000/4000*800 = 600.
             Dim outputheight As Decimal = img.Size.Height / img.Size.Width * SetPixelW
             Try
-                img = New Bitmap(img, New Size(SetPixelW, outputheight))
+                Dim resized As Image = New Bitmap(img, New Size(SetPixelW, outputheight))
+                img.Dispose() : img = resized
             Catch ex As Exception
+                ImgSkipCnt = 1 : ImgSkipConvert = 1
             End Try
         End If
         If ResizeByPercentage = 1 Then
             Try
                 ' A factor of 0.5 turns 4000x3000 into 2000x1500. CInt rounds half to even.
-                img = New Bitmap(img, New Size(CInt(img.Size.Width * [factor]), CInt(img.Size.Height * [factor])))
+                Dim resized As Image = New Bitmap(img, New Size(CInt(img.Size.Width * [factor]), CInt(img.Size.Height * [factor])))
+                img.Dispose() : img = resized
             Catch ex As Exception
                 Dim msg As String = ex.Message
                 ImgSkipCnt = 1 : ImgSkipConvert = 1
             End Try
         End If
-        ' A failed percentage resize returns before rotation and saving.
+        ' A failed resize returns before rotation and saving.
         If ImgSkipConvert = 1 Then Exit Sub
         Application.DoEvents()
         Try

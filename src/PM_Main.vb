@@ -99,11 +99,11 @@ Partial Public Class PM_Main
     ' used in update form check
     Private updatefilepath As String
     ''' <summary>
-    ''' Versions are held as whole numbers, so any dotted version text must be turned into one
-    ''' integer before it can be stored here and compared.
+    ''' Versions are compared part by part, so 1.0.0.10 is newer than 1.0.0.9. Both are 0.0 until
+    ''' a check has read them.
     ''' </summary>
-    Public current_version As Integer
-    Public online_version As Integer
+    Public current_version As New Version()
+    Public online_version As New Version()
 
     ' Used to state if error text is to be WRITTEN due to potential faults, errors or issues
 
@@ -452,7 +452,7 @@ Partial Public Class PM_Main
     ''' FindNextFile. A search handle is not closed with CloseHandle.
     ''' </summary>
     <DllImport("kernel32", EntryPoint:="FindClose", CharSet:=CharSet.Unicode)>
-    Public Shared Function FindClose(hFindFile As Long) As Long
+    Public Shared Function FindClose(hFindFile As IntPtr) As Boolean
     End Function
 
     ''' <summary>
@@ -479,15 +479,15 @@ Partial Public Class PM_Main
     ''' disposed.
     ''' </summary>
     <DllImport("kernel32.dll", EntryPoint:="ReadFile", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function ReadFile(ByVal hFile As IntPtr, ByVal Buffer As System.IntPtr, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByRef lpOverlapped As System.Threading.Overlapped) As Integer
+    Private Shared Function ReadFile(ByVal hFile As IntPtr, ByVal Buffer As System.IntPtr, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As IntPtr) As Integer
     End Function
 
     ''' <summary>
-    ''' This returns nonzero when the file name fits the wildcard spec, for example "photo.jpg"
-    ''' against "*.jpg", and zero when it does not.
+    ''' This returns True when the file name fits the wildcard spec, for example "photo.jpg"
+    ''' against "*.jpg", and False when it does not.
     ''' </summary>
     <DllImport("shlwapi.dll", EntryPoint:="PathMatchSpec", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function PathMatchSpec(pszFileParam As String, pszSpec As String) As Long
+    Private Shared Function PathMatchSpec(pszFileParam As String, pszSpec As String) As Boolean
     End Function
 
     ''' <summary>
@@ -505,7 +505,7 @@ Partial Public Class PM_Main
     ''' are not generated on the volume, the long path comes back unchanged.
     ''' </summary>
     <DllImport("kernel32.dll", EntryPoint:="GetShortPathName", CharSet:=CharSet.Unicode, SetLastError:=True)> _
-    Public Shared Function GetShortPathName(lpszLongPath As String, lpszShortPath As String, cchBuffer As Integer) As Integer
+    Public Shared Function GetShortPathName(lpszLongPath As String, lpszShortPath As System.Text.StringBuilder, cchBuffer As Integer) As Integer
     End Function
 
     ''' <summary>

@@ -111,7 +111,7 @@ Public Class QuickConvert
                 End If
             Next
 
-            If IsFile = 1 Then
+            If IsFile = 1 And Not IO.Directory.Exists(FilePathToUse) Then
                 ' Fill the spare trailing slot, then grow by one so a spare slot always remains.
                 templist(templist.Length - 1) = FilePathToUse
                 ReDim Preserve templist(templist.Length)
@@ -337,15 +337,16 @@ Public Class QuickConvert
                 PM_Main.FileExtToUse = ".WBMP"
 
             Else
-                If InStr(UCase(FileToConvert), ".WMF") <> 0 Then PM_Main.FileExtToUse = ".WMF"
+                If InStr(UCase(FileToConvert), ".WMF") <> 0 Then PM_Main.FileExtToUse = ".WMF" Else PM_Main.FileExtToUse = ""
                 Application.DoEvents()
                 PM_Main.SaveUsingFreeImageLibrary = 0
                 PM_Main.FromFile(FileToConvert)
             End If
 
             ' From here on, rescaling and saving work on PM_Main.img. The FreeImage handle is
-            ' released once per file.
+            ' released once per file, and cleared so that a later file does not release it again.
             FreeImage.Unload(PM_Main.dib)
+            PM_Main.dib.SetNull()
             Application.DoEvents()
 
             ' In pixel mode Rescale gets 0; otherwise it gets the profile's scalefactor.

@@ -94,6 +94,20 @@ Public MustInherit Class AppTest
         Return file
     End Function
 
+    ' Writes a placeable metafile, 100 x 50 units at 96 a inch, holding one rectangle.
+    Protected Sub MakeWmf(relativePath As String)
+        Dim file As String = Path.Combine(Root, relativePath)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Dim words As Short() = {&HCDD7S, &H9AC6S, 0, 0, 0, 100, 50, 96, 0, 0, 0,
+                                1, 9, &H300S, 19, 0, 0, 7, 0, 0,
+                                7, 0, &H41BS, 50, 100, 0, 0,
+                                3, 0, 0}
+        For i As Integer = 0 To 9
+            words(10) = words(10) Xor words(i)
+        Next
+        IO.File.WriteAllBytes(file, words.SelectMany(Function(w) BitConverter.GetBytes(w)).ToArray())
+    End Sub
+
     ' Runs body while a timer closes each message box the program shows, keeping its text.
     Protected Sub Answering(body As Action, Optional answer As DialogResult = DialogResult.OK)
         Using t As New Timer With {.Interval = 200}

@@ -293,16 +293,7 @@ Public Class ConvertTests
 
     <Fact>
     Public Sub WmfInputComesOutInTheFormatsTabFormat()
-        Directory.CreateDirectory(InDir)
-        ' A placeable metafile, 100 x 50 units at 96 a inch, holding one rectangle.
-        Dim words As Short() = {&HCDD7S, &H9AC6S, 0, 0, 0, 100, 50, 96, 0, 0, 0,
-                                1, 9, &H300S, 19, 0, 0, 7, 0, 0,
-                                7, 0, &H41BS, 50, 100, 0, 0,
-                                3, 0, 0}
-        For i As Integer = 0 To 9
-            words(10) = words(10) Xor words(i)
-        Next
-        File.WriteAllBytes(Path.Combine(InDir, "d.wmf"), words.SelectMany(Function(w) BitConverter.GetBytes(w)).ToArray())
+        MakeWmf("in/d.wmf")
         Dim main As CymeVel.PM_Main = Ready("No resize")
 
         main.Button5.PerformClick()

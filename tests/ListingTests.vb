@@ -17,9 +17,12 @@ Public Class ListingTests
         Assert.Equal("Convert 3 images", main.Button5.Text)
         Assert.True(main.Button5.Enabled)
 
+        ' Every search closes the folder it opened.
+        Dim openHandles As Integer = Directory.GetFileSystemEntries("/proc/self/fd").Length
         main.CheckBox1.Checked = True
         Settle(main)
         Assert.Equal("Convert 4 images", main.Button5.Text)
+        Assert.Equal(openHandles, Directory.GetFileSystemEntries("/proc/self/fd").Length)
 
         TypeFolder(main, Path.Combine(Root, "missing"))
         Assert.Equal("Convert 0 images", main.Button5.Text)
@@ -46,6 +49,19 @@ Public Class ListingTests
         End Using
         Assert.True(File.Exists(Path.Combine(Root, "qc", "drop", "deep", "b.png")))
         Assert.Contains(Path.Combine(Root, "qc"), Messages.Single())
+
+        ' A file after a metafile keeps its own name and format, and so does a PNG in a folder
+        ' named like an image.
+        MakeWmf("two/d.wmf")
+        MakeImage("two/e.jpg", 8, 8, Color.Red)
+        MakeImage("two/pics.jpg/f.png", 8, 8, Color.Red)
+        drop = New DataObject(DataFormats.FileDrop, {Path.Combine(Root, "two", "d.wmf"), Path.Combine(Root, "two", "e.jpg"), Path.Combine(Root, "two", "pics.jpg")})
+        Answering(Sub() Raise(qc.PictureBox1, "OnDragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)))
+        Dim written As String() = Directory.GetFiles(Path.Combine(Root, "qc"), "*", SearchOption.AllDirectories)
+        Assert.Contains("e.jpg", written.Select(Function(f) Path.GetFileName(f)))
+        Using b As New Bitmap(written.Single(Function(f) Path.GetFileName(f) = "f.png"))
+            Assert.Equal(Imaging.ImageFormat.Png, b.RawFormat)
+        End Using
     End Sub
 
     <Fact>
@@ -61,6 +77,16 @@ Public Class ListingTests
         Using b As New Bitmap(Path.Combine(OutDir, "a.jpg"))
             Assert.Equal(New Size(64, 48), b.Size)
         End Using
+
+        ' Options written in lower case.
+        RunProgram("/in=" & InDir & ";", "/out=" & Path.Combine(Root, "lower") & ";", "/convert:p=50;")
+        Using b As New Bitmap(Path.Combine(Root, "lower", "a.jpg"))
+            Assert.Equal(New Size(20, 15), b.Size)
+        End Using
+
+        ' Sizes given without their "@" second part.
+        RunProgram("/IN=" & InDir & ";", "/OUT=" & Path.Combine(Root, "one") & ";", "/CONVERT:W=64;", "/PX:W=8;")
+        Assert.True(File.Exists(Path.Combine(Root, "one", "a.jpg")))
     End Sub
 
     <Fact>
@@ -70,10 +96,19 @@ Public Class ListingTests
         Settle(main)
         Assert.Equal(InDir, main.TextBox1.Text.Trim())
         Assert.True(main.Visible)
+
+        CymeVel.My.MyProject.Forms.PM_Main = Nothing
+        main = StartMain("/directory=" & InDir)
+        Settle(main)
+        Assert.Equal(InDir, main.TextBox1.Text.Trim())
     End Sub
 
     <Fact>
     Public Sub ReloadOptionRestoresThePreviousSettings()
+        ' With nothing saved yet there is no folder to restore.
+        Assert.Equal("", StartMain("/RELOAD").TextBox1.Text)
+        CymeVel.My.MyProject.Forms.PM_Main = Nothing
+
         CymeVel.My.MySettings.Default.PreviousPaths = "tb1=" & Root & "*tb2=" & OutDir
         CymeVel.My.MySettings.Default.PreviousProfile = "combo3=8"
         CymeVel.My.MySettings.Default.PreviousConversionSettings = "check7*"

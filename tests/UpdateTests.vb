@@ -6,11 +6,19 @@ Public Class UpdateTests
     Private server As Process
     Private port As Integer
 
-    ' Starts the stand-in on a free port and opens the Updates tab with its proxy set to it.
-    Private Function UpdatesTab(Optional withServer As Boolean = True) As CymeVel.PM_Main
+    ' Starts the stand-in on a free port and opens the Updates tab with its proxy set to it. Given
+    ' a version, a copy of the stand-in offers that one.
+    Private Function UpdatesTab(Optional withServer As Boolean = True, Optional version As String = Nothing) As CymeVel.PM_Main
         port = FreePort()
+        Dim dir As String = serverDir
+        If version IsNot Nothing Then
+            dir = Path.Combine(Root, "server")
+            Directory.CreateDirectory(dir)
+            File.Copy(Path.Combine(serverDir, "UpdateServer.exe"), Path.Combine(dir, "UpdateServer.exe"))
+            File.WriteAllText(Path.Combine(dir, "version.txt"), version)
+        End If
         If withServer Then
-            server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(serverDir, "UpdateServer.exe") & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(dir, "UpdateServer.exe") & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             server.StandardOutput.ReadLine()
         End If
         Dim main As CymeVel.PM_Main = StartMain()
@@ -42,6 +50,21 @@ Public Class UpdateTests
         Assert.Equal(main.UpdateForm_msg6, Messages(0))
         Assert.Contains(main.UpdateForm_msg8, Messages(1))
         Assert.Equal(File.ReadAllBytes(Path.Combine(serverDir, "CymeVel_Setup.exe")), File.ReadAllBytes(installer))
+    End Sub
+
+    <Fact>
+    Public Sub VersionsAreComparedPartByPartAtEveryCheck()
+        ' 0.9.99.0 is older than the program's 1.0.0.0.
+        Dim main As CymeVel.PM_Main = UpdatesTab(version:="0.9.99.0")
+        Answering(Sub()
+                      For i As Integer = 1 To 3
+                          main.UpdateForm_Button1.PerformClick()
+                          Assert.Equal("0.9.99.0", main.UpdateForm_Label5.Text)
+                          Assert.False(main.UpdateForm_Button2.Enabled)
+                          main.UpdateForm_Label5.Text = ""
+                      Next
+                  End Sub)
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>

@@ -124,13 +124,12 @@ Namespace FreeImageAPI
             Return Handle(NativeLoad(CInt(format), NativePath(filename), CInt(flags)))
         End Function
 
-        ''' <summary>Loads the whole stream (from position 0 when seekable), format detected from
-        ''' its bytes; returns a null FIBITMAP on failure.</summary>
+        ''' <summary>Loads the stream from its current position to its end, format detected from
+        ''' those bytes; returns a null FIBITMAP on failure.</summary>
         Public Shared Function LoadFromStream(stream As Stream) As FIBITMAP
             If stream Is Nothing Then Return New FIBITMAP
             Dim bytes As Byte()
             Using buf As New MemoryStream
-                If stream.CanSeek Then stream.Position = 0
                 stream.CopyTo(buf)
                 bytes = buf.ToArray()
             End Using

@@ -1,6 +1,6 @@
 /*
  * kernel32.c - a stand-in for the Windows kernel32 functions CymeVel calls
- * (FindFirstFileW, FindNextFileW, CreateFileW, CreateDirectoryW), for running
+ * (FindFirstFileW, FindNextFileW, FindClose, CreateFileW, CreateDirectoryW), for running
  * the program under Mono on Linux.
  *
  * Paths arrive as UTF-16 with Windows prefixes and backslashes, such as
@@ -15,9 +15,8 @@
  * are resolved from the running mono executable, so this library is not
  * linked against libmono.
  *
- * Nothing in the program calls FindClose, so a search frees itself when
- * FindNextFileW reaches the end. Do not call FindNextFileW again after it
- * has returned FALSE.
+ * A search handle holds an open folder until FindClose is called on it, as
+ * on Windows.
  */
 
 #include <ctype.h>
@@ -339,10 +338,15 @@ int FindNextFileW(void *handle, WIN32_FIND_DATAW *fd)
 
 	if (!sr || handle == INVALID_HANDLE_VALUE || sr == &single)
 		return 0;
-	if (!next_entry(sr, fd)) {
-		end_search(sr);
+	return next_entry(sr, fd);
+}
+
+int FindClose(void *handle)
+{
+	if (!handle || handle == INVALID_HANDLE_VALUE)
 		return 0;
-	}
+	if (handle != &single)
+		end_search(handle);
 	return 1;
 }
 
