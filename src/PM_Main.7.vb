@@ -569,9 +569,6 @@ Partial Public Class PM_Main
             Catch ex2 As Exception
             End Try
         End If
-        ' One search per extension lists a .tif twice (".TIF" is found in ".TIFF"), so the list,
-        ' and the count shown from it, keeps each file once, as Button5_Click converts them.
-        RemoveDuplicates(FileListArray)
         thread_pb7.Abort()
         thread_pb7.Join()
     End Sub

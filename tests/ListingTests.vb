@@ -7,7 +7,7 @@ Public Class ListingTests
     Public Sub TypingAFolderCountsItsImagesAndCheckBox1AddsSubfolders()
         MakeImage("in/a.jpg", 8, 8, Color.Red)
         MakeImage("in/b.PNG", 8, 8, Color.Red)
-        ' Found by the searches for both .TIF and .TIFF, and counted once.
+        ' Matched by the .TIF search only (not by .TIFF), so counted once.
         MakeImage("in/e.tif", 8, 8, Color.Red)
         MakeImage("in/sub/c.bmp", 8, 8, Color.Red)
         File.WriteAllText(Path.Combine(Root, "in", "notes.txt"), "")
