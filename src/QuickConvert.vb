@@ -57,7 +57,7 @@ Public Class QuickConvert
     End Sub
 
     Private Sub PictureBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PictureBox1.DragDrop
-        QC_FilePath = e.Data.GetData("FileDrop", False)
+        QC_FilePath = e.Data.GetData(DataFormats.FileDrop, False)
         Call Me.BuildFileList()
         Call ConvertImages()
     End Sub
@@ -71,9 +71,8 @@ Public Class QuickConvert
         Dim templist(0) As String
         ReDim AllFiles(0)
         Dim i As Integer
-        Dim j As Integer
         Dim extension As String
-        Dim FilePath2 As String
+        Dim UpperFilePath As String
         basedir = ""
 
         Dim spltpath() As String
@@ -98,14 +97,13 @@ Public Class QuickConvert
             FilePathToUse = QC_FilePath(i)
             Application.DoEvents()
 
-            FilePath2 = FilePathToUse
-            FilePath2 = UCase(FilePath2)
+            UpperFilePath = UCase(FilePathToUse)
 
             For Each extension In PM_Main.FileTypesToConvert
                 Application.DoEvents()
                 ' The path is uppercased, so only extension entries written in upper case can
                 ' match. InStr matches the extension anywhere in the path, not only at its end.
-                If InStr(FilePath2, extension) <> 0 Then
+                If InStr(UpperFilePath, extension) <> 0 Then
                     IsFile = 1
                     Exit For
                 End If
