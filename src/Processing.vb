@@ -30,10 +30,10 @@ Public Class Processing
     Private Sub Processing_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If isMouseDown = 1 Then
             Dim posNew As New Point(e.X, e.Y)
-            Dim MyX_ As Point = Me.PointToScreen(posNew)
+            Dim posScreen As Point = Me.PointToScreen(posNew)
             ' Keeps the grab point under the cursor: pressing at client (10, 5) with the cursor at
             ' screen (300, 200) puts the window at (290, 195).
-            Me.Location = New Point(MyX_.X - MyX, MyX_.Y - MyY)
+            Me.Location = New Point(posScreen.X - MyX, posScreen.Y - MyY)
         End If
     End Sub
     Private Sub Processing_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
@@ -97,7 +97,7 @@ Public Class Processing
         My.Settings.PreviousPaths = previouspaths
         My.Settings.Save()
 
-        'Step_1 - Save last action parameters
+        ' Save last action parameters
         Dim previousprofile = "combo3=" & PM_Main.ComboBox3.SelectedIndex
 
         If PM_Main.ResizeByPixels = 1 Then
@@ -119,7 +119,7 @@ Public Class Processing
         My.Settings.PreviousProfile = previousprofile
         My.Settings.Save()
 
-        'Step_2 - Save conversion settings
+        ' Save conversion settings
 
         Dim previousconversionsettings As String = Nothing
         ' Starts as Nothing, so with no box checked the saved setting is Nothing. Each entry ends
