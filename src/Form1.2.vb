@@ -12,7 +12,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private hs As String
-    Private ic As Imaging.ImageFormat
+    Private ImgFormat As Imaging.ImageFormat
     Private ja As String
 
     ''' <summary>
@@ -20,16 +20,16 @@ Partial Public Class Form1
     ''' a failed call.
     ''' </summary>
     <DllImport("Kernel32.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function CreateFile(p0 As String, <MarshalAs(UnmanagedType.U4)> p1 As IO.FileAccess, <MarshalAs(UnmanagedType.U4)> p2 As IO.FileShare, p3 As IntPtr, <MarshalAs(UnmanagedType.U4)> p4 As IO.FileMode, p5 As Integer, p6 As IntPtr) As SafeFileHandle
+    Private Shared Function CreateFile(lpFileName As String, <MarshalAs(UnmanagedType.U4)> dwDesiredAccess As IO.FileAccess, <MarshalAs(UnmanagedType.U4)> dwShareMode As IO.FileShare, lpSecurityAttributes As IntPtr, <MarshalAs(UnmanagedType.U4)> dwCreationDisposition As IO.FileMode, dwFlagsAndAttributes As Integer, hTemplateFile As IntPtr) As SafeFileHandle
     End Function
     <DllImport("kernel32.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function ReadFile(p0 As IntPtr, p1 As IntPtr, p2 As Integer, ByRef p3 As Integer, ByVal p4 As IntPtr) As Integer
+    Private Shared Function ReadFile(hFile As IntPtr, lpBuffer As IntPtr, nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As IntPtr) As Integer
     End Function
     <DllImport("shlwapi.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function PathMatchSpec(p0 As String, p1 As String) As Boolean
+    Private Shared Function PathMatchSpec(pszFile As String, pszSpec As String) As Boolean
     End Function
     <DllImport("kernel32.dll", CharSet:=CharSet.Unicode, SetLastError:=True)>
-    Private Shared Function CreateDirectory(p0 As String, ByRef p1 As SECURITY_ATTRIBUTES) As Boolean
+    Private Shared Function CreateDirectory(lpPathName As String, ByRef lpSecurityAttributes As SECURITY_ATTRIBUTES) As Boolean
     End Function
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -242,13 +242,13 @@ Partial Public Class Form1
                 ' Profile keys are numbered from 1 to the stored count, e.g. Profile_1_Name.
                 For i As Integer = 1 To c_p
                     Dim t_name As String = upf.GetString("Profiles", "Profile_" & i & "_Name", String.Empty)
-                    Dim t_name2 As String = upf.GetString("Profiles", "Profile_" & i & "_maxWidth", String.Empty)
+                    Dim t_width As String = upf.GetString("Profiles", "Profile_" & i & "_maxWidth", String.Empty)
                     Dim t_height As String = upf.GetString("Profiles", "Profile_" & i & "_maxHeight", String.Empty)
                     Dim t_custom As String = upf.GetString("Profiles", "Profile_" & i & "_CustomSizeText", String.Empty)
                     ' With "=", VB treats Nothing and an empty string as equal. An empty
                     ' custom-size entry therefore falls back to showing the max width and height.
                     If t_custom = Nothing Then
-                        CustomProfile = ChrW(40) & t_name & ChrW(41) & ChrW(32) & t_name2 & ChrW(180) & t_height
+                        CustomProfile = ChrW(40) & t_name & ChrW(41) & ChrW(32) & t_width & ChrW(180) & t_height
                     Else
                         CustomProfile = ChrW(40) & t_name & ChrW(41) & ChrW(32) & t_custom & ""
                     End If
@@ -281,7 +281,7 @@ Partial Public Class Form1
 
         ShowHideControls(ChrW(1281) & ChrW(1408) & ChrW(1658))
 
-        ic = Drawing.Imaging.ImageFormat.Jpeg
+        ImgFormat = Drawing.Imaging.ImageFormat.Jpeg
 
         Button3.Text = Form1_mi6 & ChrW(32) & My.Settings.InputPreviousPath
         Button2.Text = Form1_mi6 & ChrW(32) & My.Settings.OutputPreviousPath

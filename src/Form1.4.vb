@@ -13,7 +13,7 @@ Imports FreeImageAPI
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "CODE_6"
+#Region "Language file"
     ''' <summary>
     ''' Reads the language file and copies its strings onto this form and the other forms.
     ''' ReadElementString takes elements strictly in sequence, so the file must list every element
@@ -21,17 +21,17 @@ Partial Public Class Form1
     ''' leaves the remaining texts unchanged.
     ''' </summary>
     Sub GetLangXML()
-        Dim x As String = Nothing
+        Dim langName As String = Nothing
 
         If LanguangesComboBox.SelectedItem = Nothing Then
-            x = My.Settings.LangToUse
+            langName = My.Settings.LangToUse
         Else
-            x = LanguangesComboBox.SelectedItem
+            langName = LanguangesComboBox.SelectedItem
         End If
 
         Dim xmlTextReader As XmlTextReader
         ' A selection of "English" opens StartupPath\PM_Languages\English.pml.
-        Dim xmlPATH As String = Application.StartupPath + "\PM_Languages\" + x + ".pml"
+        Dim xmlPATH As String = Application.StartupPath + "\PM_Languages\" + langName + ".pml"
         xmlTextReader = New XmlTextReader(xmlPATH)
         ' External DTDs and entities referenced by the language file are not resolved.
         xmlTextReader.XmlResolver = Nothing
@@ -324,7 +324,7 @@ Partial Public Class Form1
     Sub GetProfileXML_Names()
 
 
-#Region "CODE_1"
+#Region "Profile names"
         'For Form1Load Event
 
         PermanentProfileComboBox.Items.Clear()
@@ -374,7 +374,7 @@ Partial Public Class Form1
     Sub GetProfileXML_Values()
 
 
-#Region "CODE_2"
+#Region "Profile values"
         'For Form1Load Event and ListBoxChanged Event
 
         ds_values.Clear()
@@ -399,7 +399,7 @@ Partial Public Class Form1
         Dim rowIndex As Integer
         ' Find searches the sort column, so the Sort on "name" above is required. A key with no
         ' matching row returns -1.
-        rowIndex = dv.Find(CStr(pid))
+        rowIndex = dv.Find(pid)
 
         ' When no row matches, P1 to P10 and the controls they feed keep the values from the
         ' previous profile.
@@ -461,7 +461,7 @@ Partial Public Class Form1
     Sub GetCustomProfiles()
 
 
-#Region "CODE_3"
+#Region "Custom profiles"
         'For CustomProfiles - Form1Load and ListBoxChanged events
 
         Dim CustomPath As New clsIniFile(userprofilepath)
@@ -503,7 +503,7 @@ Partial Public Class Form1
 
     Sub WriteToErrorLog(ByVal filename As String, ByVal Reason As String)
 
-#Region "CODE_Error log Function - Info Only"
+#Region "Error log"
         ' The check happens before anything is written, so the log tab is rebuilt here only when
         ' the file already existed. A newly created file gets its tab through the
         ' IsErrorTabCreated check below.
@@ -578,7 +578,7 @@ Partial Public Class Form1
     Sub ShowHideControls(ByVal ans As String)
 
 
-#Region "CODE_5"
+#Region "Show or hide controls"
         'Sub to Show or Hide Controls in Form1
         If ans = "Disable" Then
 
@@ -642,7 +642,7 @@ Partial Public Class Form1
     Private Sub FolderMonitor_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FolderMonitor.Created
 
 
-#Region "CODE_7"
+#Region "Refresh list on Created"
         Try
             ' The short pause gives the writing program a moment before the folder is listed. Any
             ' exception is swallowed, so a failed refresh just leaves the list as it was.
@@ -660,7 +660,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub FolderMonitor_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FolderMonitor.Changed
 
-#Region "CODE_8"
+#Region "Refresh list on Changed"
         Try
             Threading.Thread.Sleep(100)
             GetImgList()
@@ -673,7 +673,7 @@ Partial Public Class Form1
     ''' Handles Deleted.
     ''' </summary>
     Private Sub FolderMonitor_Created2(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FolderMonitor.Deleted
-#Region "CODE_9"
+#Region "Refresh list on Deleted"
         Try
             Threading.Thread.Sleep(100)
             GetImgList()
@@ -687,7 +687,7 @@ Partial Public Class Form1
     ''' RenamedEventArgs.
     ''' </summary>
     Private Sub FolderMonitor_Created(ByVal sender As Object, ByVal e As System.IO.RenamedEventArgs) Handles FolderMonitor.Renamed
-#Region "CODE_10"
+#Region "Refresh list on Renamed"
         'Sub is used to Get the Number of Images and add them to ListView
         Try
             Threading.Thread.Sleep(100)
@@ -701,22 +701,22 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Matches the extension anywhere in the name, ignoring case, and the first test that hits
-    ''' wins, so "a.jpg.png" gives Jpeg. A name with none of these extensions leaves ic as it was.
+    ''' wins, so "a.jpg.png" gives Jpeg. A name with none of these extensions leaves ImgFormat as it was.
     ''' </summary>
     Sub SetImgFormat(ByVal filename As String)
-#Region "CODE_11"
+#Region "Image format from extension"
         If InStr(UCase(filename), ".JPG") > 0 _
         Or InStr(UCase(filename), ".JPEG") > 0 Then
-            ic = Imaging.ImageFormat.Jpeg
+            ImgFormat = Imaging.ImageFormat.Jpeg
         ElseIf InStr(UCase(filename), ".PNG") > 0 Then
-            ic = Imaging.ImageFormat.Png
+            ImgFormat = Imaging.ImageFormat.Png
         ElseIf InStr(UCase(filename), ".BMP") > 0 Then
-            ic = Imaging.ImageFormat.Bmp
+            ImgFormat = Imaging.ImageFormat.Bmp
         ElseIf InStr(UCase(filename), ".TIFF") > 0 _
         Or InStr(UCase(filename), ".TIF") > 0 Then
-            ic = Imaging.ImageFormat.Tiff
+            ImgFormat = Imaging.ImageFormat.Tiff
         ElseIf InStr(UCase(filename), ".GIF") > 0 Then
-            ic = Imaging.ImageFormat.Gif
+            ImgFormat = Imaging.ImageFormat.Gif
         End If
 #End Region
 

@@ -41,11 +41,11 @@ Partial Public Class Form1
         Public dwReserved0 As UInt32
         Public dwReserved1 As UInt32
         <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> Public cFileName As String
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=14)> Public cAlternateFileName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=MAX_ALTERNATE)> Public cAlternateFileName As String
     End Structure
 
     '===============================================================================
-    Private Declare Unicode Function CreateDirectory Lib "kernel32" Alias "CreateDirectory" (ByVal path As String, ByRef p As SECURITY_ATTRIBUTES) As Boolean
+    Private Declare Unicode Function CreateDirectory Lib "kernel32" Alias "CreateDirectory" (ByVal lpPathName As String, ByRef lpSecurityAttributes As SECURITY_ATTRIBUTES) As Boolean
     Private Declare Unicode Function PathMatchSpec Lib "shlwapi.dll" Alias "PathMatchSpec" (ByVal pszFileParam As String, ByVal pszSpec As String) As Boolean
 
     ''' <summary>
@@ -70,11 +70,11 @@ Partial Public Class Form1
     ''' 2) arrive as FILE_READ_DATA and FILE_WRITE_DATA.
     ''' </summary>
     <DllImport("Kernel32.dll", SetLastError:=True, CharSet:=CharSet.Unicode)> _
-    Private Shared Function CreateFile(ByVal p0 As String, <MarshalAs(UnmanagedType.U4)> ByVal p1 As System.IO.FileAccess, <MarshalAs(UnmanagedType.U4)> ByVal p2 As System.IO.FileShare, ByVal p3 As IntPtr, <MarshalAs(UnmanagedType.U4)> ByVal p4 As System.IO.FileMode, ByVal p5 As Integer, ByVal p6 As IntPtr) As Microsoft.Win32.SafeHandles.SafeFileHandle
+    Private Shared Function CreateFile(ByVal lpFileName As String, <MarshalAs(UnmanagedType.U4)> ByVal dwDesiredAccess As System.IO.FileAccess, <MarshalAs(UnmanagedType.U4)> ByVal dwShareMode As System.IO.FileShare, ByVal lpSecurityAttributes As IntPtr, <MarshalAs(UnmanagedType.U4)> ByVal dwCreationDisposition As System.IO.FileMode, ByVal dwFlagsAndAttributes As Integer, ByVal hTemplateFile As IntPtr) As Microsoft.Win32.SafeHandles.SafeFileHandle
     End Function
 
     <DllImport("kernel32.dll", SetLastError:=True, CharSet:=CharSet.Unicode)> _
-       Private Shared Function ReadFile(ByVal p0 As IntPtr, ByVal p1 As IntPtr, ByVal p2 As Integer, ByRef p3 As Integer, ByVal p4 As IntPtr) As Integer
+       Private Shared Function ReadFile(ByVal hFile As IntPtr, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As IntPtr) As Integer
     End Function
 
     Sub FromFile(ByVal filename As String)
@@ -125,7 +125,7 @@ Partial Public Class Form1
 
                 If MyAppConfig.imgquickconvert = 0 Then
                     If LaunchedFromShell = True Then
-                        frm.imgBefore.Image = CType(img, Image)
+                        frm.imgBefore.Image = img
                     End If
                 End If
                 ErrBinding = 0
@@ -565,11 +565,11 @@ DisposeStreams:
         DestinationPathToVerify = RemoveLastCharIfMatch(DestinationPathToVerify)
 
         FindHandle = FindFirstFile(DestinationPathToVerify, wfd)
-        Dim tmp As Boolean
+        Dim isDirectory As Boolean
         ' True only when a match was found and it is a directory.
-        tmp = (FindHandle <> -1) And (wfd.dwFileAttributes And IO.FileAttributes.Directory)
+        isDirectory = (FindHandle <> -1) And (wfd.dwFileAttributes And IO.FileAttributes.Directory)
         If FindHandle <> -1 Then FindClose(FindHandle)
-        Return tmp
+        Return isDirectory
 
     End Function
 
