@@ -13,7 +13,7 @@ Partial Public Class PM_Main
 
 #Region "Handle Borders & topbar"
 
-    Private WithEvents TestWorker As BackgroundWorker
+    Private WithEvents ClockWorker As BackgroundWorker
 
 #End Region
 

@@ -261,21 +261,21 @@ Restart:
                         ElseIf InStr(UCase(arg), "/CONVERT:") <> 0 Then
 
                             DebugOnly = 0
-                            Dim YouPdtMatch As String = arg
+                            Dim convertArg As String = arg
 
                             ' Check for single entry such as /CONVERT:P=0 etc.
-                            If InStr(UCase(YouPdtMatch), "/CONVERT:P=") <> 0 Then
+                            If InStr(UCase(convertArg), "/CONVERT:P=") <> 0 Then
 
-                                Dim prof_single As String = Replace(YouPdtMatch, "/CONVERT:P=", "", Compare:=CompareMethod.Text)
+                                Dim prof_single As String = Replace(convertArg, "/CONVERT:P=", "", Compare:=CompareMethod.Text)
                                 ' P is 1-based. "/CONVERT:P=3" gives 3, which selects ComboBox1
                                 ' index 2 later.
                                 cmdline_Profile_P = CInt(prof_single)
 
                                 ' or Check for the two entries such as /CONVERT:W=0@H=0 etc.
-                            ElseIf (InStr(UCase(YouPdtMatch), "/CONVERT:W=") Or InStr(UCase(YouPdtMatch), "/CONVERT:H=")) <> 0 Then
+                            ElseIf (InStr(UCase(convertArg), "/CONVERT:W=") Or InStr(UCase(convertArg), "/CONVERT:H=")) <> 0 Then
 
                                 ' Get the items
-                                Dim sizes As String = Replace(YouPdtMatch, "/CONVERT:", "", Compare:=CompareMethod.Text)
+                                Dim sizes As String = Replace(convertArg, "/CONVERT:", "", Compare:=CompareMethod.Text)
                                 ' Extract each parameter ie. w and h
                                 Dim size_argu() As String = sizes.Split("@")
 
@@ -292,17 +292,17 @@ Restart:
                                     cmdline_Profile_H = Replace(size_argu(1), "H=", "", Compare:=CompareMethod.Text)
                                 End If
 
-                            ElseIf InStr(UCase(YouPdtMatch), "/CONVERT:MW=") <> 0 Then ' check for map width entry
+                            ElseIf InStr(UCase(convertArg), "/CONVERT:MW=") <> 0 Then ' check for map width entry
 
-                                Dim prof_single As String = Replace(YouPdtMatch, "/CONVERT:MW=", "", Compare:=CompareMethod.Text)
+                                Dim prof_single As String = Replace(convertArg, "/CONVERT:MW=", "", Compare:=CompareMethod.Text)
                                 cmdline_Profile_MW = CInt(prof_single)
 
-                            ElseIf InStr(UCase(YouPdtMatch), "/CONVERT:MH=") <> 0 Then ' check for map height entry
+                            ElseIf InStr(UCase(convertArg), "/CONVERT:MH=") <> 0 Then ' check for map height entry
 
-                                Dim prof_single As String = Replace(YouPdtMatch, "/CONVERT:MH=", "", Compare:=CompareMethod.Text)
+                                Dim prof_single As String = Replace(convertArg, "/CONVERT:MH=", "", Compare:=CompareMethod.Text)
                                 cmdline_Profile_MH = CInt(prof_single)
 
-                            ElseIf InStr(UCase(YouPdtMatch), "/CONVERT:NO") <> 0 Then ' check for no resize
+                            ElseIf InStr(UCase(convertArg), "/CONVERT:NO") <> 0 Then ' check for no resize
 
                                 cmdline_Profile_No = True
 
@@ -359,8 +359,8 @@ ReloadCymeVel:
         Try
             ' "50" gives a scalefactor of 0.5. Non-numeric text is swallowed and leaves
             ' scalefactor unchanged.
-            Dim int As Double = CDbl(Me.ComboBox1.Text)
-            scalefactor = int / 100
+            Dim percentage As Double = CDbl(Me.ComboBox1.Text)
+            scalefactor = percentage / 100
         Catch ex As Exception
         End Try
 
@@ -642,17 +642,17 @@ ShowMainForm:
 #Region "Timer"
 
     ''' <summary>
-    ''' The Handles clauses require TestWorker to be WithEvents, so assigning a new worker rewires
+    ''' The Handles clauses require ClockWorker to be WithEvents, so assigning a new worker rewires
     ''' DoWork and ProgressChanged to it.
     ''' </summary>
     Private Sub RunInBackground()
         'Changes Control to Reflect That a Thread Is Running
-        TestWorker = New System.ComponentModel.BackgroundWorker
+        ClockWorker = New System.ComponentModel.BackgroundWorker
         'Changes The Properties Of The BackgroundWorker
-        TestWorker.WorkerReportsProgress = True
-        TestWorker.WorkerSupportsCancellation = True
+        ClockWorker.WorkerReportsProgress = True
+        ClockWorker.WorkerSupportsCancellation = True
         'Runs The BackgroundWorker
-        TestWorker.RunWorkerAsync()
+        ClockWorker.RunWorkerAsync()
     End Sub
 
     ''' <summary>
@@ -661,16 +661,16 @@ ShowMainForm:
     ''' </summary>
     Private Sub StopInBackground()
         'Cancels The BackgroundWorker
-        TestWorker.CancelAsync()
+        ClockWorker.CancelAsync()
     End Sub
 
-    Private Sub TestWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles TestWorker.DoWork
+    Private Sub ClockWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ClockWorker.DoWork
 
         Dim counter As Long = 0
         Do While True
 
-            If TestWorker.CancellationPending Then Exit Do
-            TestWorker.ReportProgress(counter, "")
+            If ClockWorker.CancellationPending Then Exit Do
+            ClockWorker.ReportProgress(counter, "")
             Threading.Thread.Sleep(1000)
             ' After 60 the counter starts again at 1, so it never exceeds 60 and each minute has
             ' 60 reports. The loop therefore ends only on cancellation.
@@ -684,7 +684,7 @@ ShowMainForm:
 
     End Sub
 
-    Private Sub TestWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles TestWorker.ProgressChanged
+    Private Sub ClockWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles ClockWorker.ProgressChanged
         ' The worker was started from the UI thread, so this handler runs there and may set labels
         ' directly. The progress value carries seconds, not a percentage.
         secs = CInt(e.ProgressPercentage)
@@ -727,7 +727,7 @@ ShowMainForm:
 
     End Sub
 
-    Private Sub TestWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles TestWorker.RunWorkerCompleted
+    Private Sub ClockWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ClockWorker.RunWorkerCompleted
 
     End Sub
 

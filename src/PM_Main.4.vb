@@ -20,8 +20,8 @@ Partial Public Class PM_Main
             Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\CymeVel")
         End If
 
-        Dim total As Double
-        Dim BytesDownloaded As Long
+        Dim speed As Double
+        Dim totalBytes As Long
         Dim downloadedBytes As Integer
         Dim currentbytes As Integer
 
@@ -41,17 +41,17 @@ Partial Public Class PM_Main
         End Try
 
         'Get the content length
-        BytesDownloaded = UpdateEXEResponse.ContentLength
+        totalBytes = UpdateEXEResponse.ContentLength
 
         'Start download
 
         'Change the buttons to downlaod
         Dim c As New ChangeTextsSafe(AddressOf ChangeTexts)
-        Me.Invoke(c, New Object() {BytesDownloaded, 0, 0, 0})
+        Me.Invoke(c, New Object() {totalBytes, 0, 0, 0})
 
         Dim UpdateEXEStream As New FileStream(UpdateEXEPath, FileMode.Create)
 
-        total = -1.0
+        speed = -1.0
         Dim counter As Integer = 0
         Dim percentCompleted As Short
 
@@ -67,9 +67,9 @@ Partial Public Class PM_Main
             currentbytes = UpdateEXEResponse.GetResponseStream.Read(bytes, 0, 4096)
             downloadedBytes += currentbytes
             ' A response without a length (-1) gives no percentage.
-            If BytesDownloaded > 0 Then percentCompleted = Math.Round((downloadedBytes * 100.0) / BytesDownloaded)
+            If totalBytes > 0 Then percentCompleted = Math.Round((downloadedBytes * 100.0) / totalBytes)
 
-            Me.Invoke(c, New Object() {BytesDownloaded, downloadedBytes, percentCompleted, total})
+            Me.Invoke(c, New Object() {totalBytes, downloadedBytes, percentCompleted, speed})
 
             If currentbytes = 0 Then
                 Exit Do

@@ -485,7 +485,7 @@ Partial Public Class PM_Main
         ' Any failure, from a bad address to data that is not an image, clears the picture box
         ' instead of raising an error.
         Try
-            Dim img As Image
+            Dim webImage As Image
             Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
             ' The image is read from a copy of the body, as GDI+ needs its stream for the image's
             ' life and the response is closed, also when reading fails.
@@ -493,9 +493,9 @@ Partial Public Class PM_Main
             Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
                 response.GetResponseStream().CopyTo(data)
             End Using
-            img = Image.FromStream(data)
+            webImage = Image.FromStream(data)
             pb.SizeMode = PictureBoxSizeMode.StretchImage
-            pb.Image = img
+            pb.Image = webImage
         Catch ex As Exception
             pb.Image = Nothing
         End Try

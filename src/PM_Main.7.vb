@@ -364,54 +364,54 @@ Partial Public Class PM_Main
     Public Sub GetProfileXML_Values()
         If ComboBox3.SelectedIndex > profilecnt Then
             CustomDS_Values.Clear()
-            Dim rdtz_ As XmlReader = XmlReader.Create(userprofilepathXML, New XmlReaderSettings())
-            CustomDS_Values.ReadXml(rdtz_)
-            Dim dv6 As DataView
-            dv6 = New DataView(CustomDS_Values.Tables(0))
-            dv6.Sort = "Name"
+            Dim xmlrdr_CustomDS_values As XmlReader = XmlReader.Create(userprofilepathXML, New XmlReaderSettings())
+            CustomDS_Values.ReadXml(xmlrdr_CustomDS_values)
+            Dim defaultview_CustomDS_values As DataView
+            defaultview_CustomDS_values = New DataView(CustomDS_Values.Tables(0))
+            defaultview_CustomDS_values.Sort = "Name"
             ' Find needs the view sorted on Name and returns -1 when no row matches, for example
             ' for the "Error: No Profile Name" placeholder. In that case the current settings stay
             ' as they are. With duplicate names, only one of the rows is found.
-            Dim n2 As Integer = dv6.Find(ComboBox3.SelectedItem)
-            If n2 <> -1 Then
-                P1 = dv6.Item(n2).Item("ResizeNo").ToString
-                If dv6.Item(n2).Item("TextBox5.Enabled").ToString.ToLower = "true" Then
-                    P2 = True
+            Dim n As Integer = defaultview_CustomDS_values.Find(ComboBox3.SelectedItem)
+            If n <> -1 Then
+                ProfileResizeNo = defaultview_CustomDS_values.Item(n).Item("ResizeNo").ToString
+                If defaultview_CustomDS_values.Item(n).Item("TextBox5.Enabled").ToString.ToLower = "true" Then
+                    ProfileWidthEnabled = True
                 Else
-                    P2 = False
+                    ProfileWidthEnabled = False
                 End If
-                P3 = dv6.Item(n2).Item("TextBox5.Text").ToString
-                If dv6.Item(n2).Item("TextBox6.Enabled").ToString.ToLower = "true" Then
-                    P4 = True
+                ProfileWidth = defaultview_CustomDS_values.Item(n).Item("TextBox5.Text").ToString
+                If defaultview_CustomDS_values.Item(n).Item("TextBox6.Enabled").ToString.ToLower = "true" Then
+                    ProfileHeightEnabled = True
                 Else
-                    P4 = False
+                    ProfileHeightEnabled = False
                 End If
-                P5 = dv6.Item(n2).Item("TextBox6.Text").ToString
-                If dv6.Item(n2).Item("ComboBox1.Enabled").ToString.ToLower = "true" Then
-                    P6 = True
+                ProfileHeight = defaultview_CustomDS_values.Item(n).Item("TextBox6.Text").ToString
+                If defaultview_CustomDS_values.Item(n).Item("ComboBox1.Enabled").ToString.ToLower = "true" Then
+                    ProfilePercentageEnabled = True
                     ' In this branch ComboBox1's text is restored only when the profile enables
                     ' it. The built-in branch below never sets it.
-                    ComboBox1.Text = dv6.Item(n2).Item("ComboBox1.Text").ToString
+                    ComboBox1.Text = defaultview_CustomDS_values.Item(n).Item("ComboBox1.Text").ToString
                 Else
-                    P6 = False
+                    ProfilePercentageEnabled = False
                 End If
-                P7 = dv6.Item(n2).Item("ResizeByPixelsWidth").ToString
-                P8 = dv6.Item(n2).Item("ResizeByPixelsHeight").ToString
-                P9 = dv6.Item(n2).Item("ResizeByPercentage").ToString
-                P10 = dv6.Item(n2).Item("ResizeByPixels").ToString
+                ProfileResizeByPixelsWidth = defaultview_CustomDS_values.Item(n).Item("ResizeByPixelsWidth").ToString
+                ProfileResizeByPixelsHeight = defaultview_CustomDS_values.Item(n).Item("ResizeByPixelsHeight").ToString
+                ProfileResizeByPercentage = defaultview_CustomDS_values.Item(n).Item("ResizeByPercentage").ToString
+                ProfileResizeByPixels = defaultview_CustomDS_values.Item(n).Item("ResizeByPixels").ToString
 
-                ResizeNo = P1
-                TextBox5.Enabled = P2
-                TextBox5.Text = P3
-                TextBox6.Enabled = P4
-                TextBox6.Text = P5
-                ComboBox1.Enabled = P6
-                ResizeByPixelsWidth = P7
-                ResizeByPixelsHeight = P8
-                ResizeByPercentage = P9
-                ResizeByPixels = P10
+                ResizeNo = ProfileResizeNo
+                TextBox5.Enabled = ProfileWidthEnabled
+                TextBox5.Text = ProfileWidth
+                TextBox6.Enabled = ProfileHeightEnabled
+                TextBox6.Text = ProfileHeight
+                ComboBox1.Enabled = ProfilePercentageEnabled
+                ResizeByPixelsWidth = ProfileResizeByPixelsWidth
+                ResizeByPixelsHeight = ProfileResizeByPixelsHeight
+                ResizeByPercentage = ProfileResizeByPercentage
+                ResizeByPixels = ProfileResizeByPixels
             End If
-            rdtz_.Close()
+            xmlrdr_CustomDS_values.Close()
         Else
             ds_values.Clear()
             ' A SelectedIndex of -1 (nothing selected) gives "00", which is mapped to the first
@@ -432,39 +432,39 @@ Partial Public Class PM_Main
             defaultview_values.Sort = "Profile_ID"
             Dim n As Integer = defaultview_values.Find(pid)
             If n <> -1 Then
-                P1 = defaultview_values.Item(n).Item("ResizeNo").ToString
+                ProfileResizeNo = defaultview_values.Item(n).Item("ResizeNo").ToString
                 If defaultview_values.Item(n).Item("TextBox5.Enabled").ToString.ToLower = "true" Then
-                    P2 = True
+                    ProfileWidthEnabled = True
                 Else
-                    P2 = False
+                    ProfileWidthEnabled = False
                 End If
-                P3 = defaultview_values.Item(n).Item("TextBox5.Text").ToString
+                ProfileWidth = defaultview_values.Item(n).Item("TextBox5.Text").ToString
                 If defaultview_values.Item(n).Item("TextBox6.Enabled").ToString.ToLower = "true" Then
-                    P4 = True
+                    ProfileHeightEnabled = True
                 Else
-                    P4 = False
+                    ProfileHeightEnabled = False
                 End If
-                P5 = defaultview_values.Item(n).Item("TextBox6.Text").ToString
+                ProfileHeight = defaultview_values.Item(n).Item("TextBox6.Text").ToString
                 If defaultview_values.Item(n).Item("ComboBox1.Enabled").ToString.ToLower = "true" Then
-                    P6 = True
+                    ProfilePercentageEnabled = True
                 Else
-                    P6 = False
+                    ProfilePercentageEnabled = False
                 End If
-                P7 = defaultview_values.Item(n).Item("ResizeByPixelsWidth").ToString
-                P8 = defaultview_values.Item(n).Item("ResizeByPixelsHeight").ToString
-                P9 = defaultview_values.Item(n).Item("ResizeByPercentage").ToString
-                P10 = defaultview_values.Item(n).Item("ResizeByPixels").ToString
+                ProfileResizeByPixelsWidth = defaultview_values.Item(n).Item("ResizeByPixelsWidth").ToString
+                ProfileResizeByPixelsHeight = defaultview_values.Item(n).Item("ResizeByPixelsHeight").ToString
+                ProfileResizeByPercentage = defaultview_values.Item(n).Item("ResizeByPercentage").ToString
+                ProfileResizeByPixels = defaultview_values.Item(n).Item("ResizeByPixels").ToString
 
-                ResizeNo = P1
-                TextBox5.Enabled = P2
-                TextBox5.Text = P3
-                TextBox6.Enabled = P4
-                TextBox6.Text = P5
-                ComboBox1.Enabled = P6
-                ResizeByPixelsWidth = P7
-                ResizeByPixelsHeight = P8
-                ResizeByPercentage = P9
-                ResizeByPixels = P10
+                ResizeNo = ProfileResizeNo
+                TextBox5.Enabled = ProfileWidthEnabled
+                TextBox5.Text = ProfileWidth
+                TextBox6.Enabled = ProfileHeightEnabled
+                TextBox6.Text = ProfileHeight
+                ComboBox1.Enabled = ProfilePercentageEnabled
+                ResizeByPixelsWidth = ProfileResizeByPixelsWidth
+                ResizeByPixelsHeight = ProfileResizeByPixelsHeight
+                ResizeByPercentage = ProfileResizeByPercentage
+                ResizeByPixels = ProfileResizeByPixels
             End If
             xmlrdr_values.Close()
 

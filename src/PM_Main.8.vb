@@ -346,13 +346,13 @@ Partial Public Class PM_Main
     End Sub
 
     Public Sub ReadDataToMemory(ByVal fileName As String)
-        Dim fh As SafeFileHandle : Dim convertedData As String = Nothing
+        Dim fh As SafeFileHandle : Dim longPath As String = Nothing
         If fileName.StartsWith("\\") Then
-            fileName = fileName.Remove(0, 2) : convertedData = "\\?\UNC\" & fileName
+            fileName = fileName.Remove(0, 2) : longPath = "\\?\UNC\" & fileName
         Else
-            convertedData = "\\?\" & fileName
+            longPath = "\\?\" & fileName
         End If
-        fh = CreateFile(convertedData, FileAccess.Read, FileShare.None, IntPtr.Zero, FileMode.Open, 0, IntPtr.Zero)
+        fh = CreateFile(longPath, FileAccess.Read, FileShare.None, IntPtr.Zero, FileMode.Open, 0, IntPtr.Zero)
         ' The error code is read immediately after CreateFile, before any other call can replace
         ' it.
         Dim errorcode As Integer = Marshal.GetLastWin32Error()
@@ -387,34 +387,34 @@ Partial Public Class PM_Main
             filename = dirpath & "\" & filenm & "." & LCase(ComboBox2.SelectedItem.ToString)
         End If
 
-        Dim s10 As New MemoryStream
+        Dim encodedStream As New MemoryStream
         If QuickConvert.imgquickconvert = 1 Then
             SetImgFormat(filename)
         End If
 
         Try
-            img.Save(s10, imgFormat)
+            img.Save(encodedStream, imgFormat)
             ' TIFF is first encoded by GDI+, then reloaded by FreeImage and written straight to
             ' filename. The setting selects no compression for 0 or LZW for 1. As in the
             ' writeToDisk branch below, which the GoTo skips, SimulationMode writes nothing and
             ' the written file is added to FileListArrayToNewPath.
             If InStr(LCase(filename), ".tif") Or InStr(LCase(filename), ".tiff") Then
                 ' FreeImage reads from the stream's position, which the encode left at the end.
-                s10.Position = 0
-                Dim siez As FreeImageAPI.FIBITMAP = FreeImageAPI.FreeImage.LoadFromStream(s10)
+                encodedStream.Position = 0
+                Dim tiffDib As FreeImageAPI.FIBITMAP = FreeImageAPI.FreeImage.LoadFromStream(encodedStream)
                 If SimulationMode = 0 Then
                     If LCase(My.Settings.TIF_Enc_Comp) = 0 Then
-                        FreeImageAPI.FreeImage.Save(FIF_TIFF, siez, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_NONE)
+                        FreeImageAPI.FreeImage.Save(FIF_TIFF, tiffDib, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_NONE)
                     ElseIf LCase(My.Settings.TIF_Enc_Comp) = 1 Then
-                        FreeImageAPI.FreeImage.Save(FIF_TIFF, siez, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_LZW)
+                        FreeImageAPI.FreeImage.Save(FIF_TIFF, tiffDib, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_LZW)
                     End If
                     FileListToNewPathArrayBuilder(filename)
                 End If
-                FreeImageAPI.FreeImage.Unload(siez) : siez.SetNull() : GoTo DisposeStreams
+                FreeImageAPI.FreeImage.Unload(tiffDib) : tiffDib.SetNull() : GoTo DisposeStreams
             Else
 
                 ' Non-TIFF images are disposed here because their encoded bytes are already in
-                ' s10.
+                ' encodedStream.
                 img.Dispose()
             End If
         Catch ex As Exception
@@ -424,15 +424,15 @@ Partial Public Class PM_Main
         End Try
 
         Try
-            Dim imagio() As Byte = s10.ToArray
+            Dim imageBytes() As Byte = encodedStream.ToArray
             If SetFormatForAll = 1 Then
                 If SimulationMode = 0 Then
-                    writeToDisk(dirpath & "\" & filenm & "." & LCase(ComboBox2.SelectedItem.ToString), imagio)
+                    writeToDisk(dirpath & "\" & filenm & "." & LCase(ComboBox2.SelectedItem.ToString), imageBytes)
                     FileListToNewPathArrayBuilder(dirpath & "\" & filenm & "." & LCase(ComboBox2.SelectedItem.ToString))
                 End If
             Else
                 If SimulationMode = 0 Then
-                    writeToDisk(dirpath & "\" & filenm & ext, imagio)
+                    writeToDisk(dirpath & "\" & filenm & ext, imageBytes)
 
                     FileListToNewPathArrayBuilder(dirpath & "\" & filenm & ext)
                 End If
@@ -442,9 +442,9 @@ Partial Public Class PM_Main
             If cmdline_SupressMsgs = 0 Then WriteToErrorLog(filename, Form1_err2)
         End Try
 DisposeStreams:
-        s10.Dispose()
+        encodedStream.Dispose()
         img.Dispose()
-        s10.Dispose()
+        encodedStream.Dispose()
         img.Dispose()
 
         dib.SetNull()
@@ -463,7 +463,7 @@ DisposeStreams:
         FileListArrayToNewPathInt = FileListArrayToNewPathInt + 1
     End Sub
 
-    Sub Rescale(ByVal [factor] As Double)
+    Sub Rescale(ByVal factor As Double)
         If ResizeByPixels = 1 Then
             SetPixelW = TextBox5.Text
             SetPixelH = TextBox6.Text
@@ -516,7 +516,7 @@ DisposeStreams:
         If ResizeByPercentage = 1 Then
             Try
                 ' A factor of 0.5 turns 4000x3000 into 2000x1500. CInt rounds half to even.
-                Dim resized As Image = New Bitmap(img, New Size(CInt(img.Size.Width * [factor]), CInt(img.Size.Height * [factor])))
+                Dim resized As Image = New Bitmap(img, New Size(CInt(img.Size.Width * factor), CInt(img.Size.Height * factor)))
                 img.Dispose() : img = resized
             Catch ex As Exception
                 Dim msg As String = ex.Message
@@ -546,24 +546,24 @@ DisposeStreams:
         If System.IO.File.Exists(errorlog) Then
             PictureBox22.Visible = True
         Else
-            Dim duh As New StreamWriter(errorlog)
-            duh.WriteLine("<html><head><meta http-equiv=""Content-Type"" content=""text/html;charset=UTF-8"" /></head>")
-            duh.Close()
+            Dim headerWriter As New StreamWriter(errorlog)
+            headerWriter.WriteLine("<html><head><meta http-equiv=""Content-Type"" content=""text/html;charset=UTF-8"" /></head>")
+            headerWriter.Close()
         End If
-        Dim ou As New StreamWriter(errorlog, True)
+        Dim logWriter As New StreamWriter(errorlog, True)
         Dim thetime As DateTime : Dim finaltime As String
         thetime = DateTime.Now()
         ' Fields are not zero-padded, so 9:05:07 is written as 9:5.7.
         finaltime = thetime.Day() & "/" & thetime.Month() & "/" & thetime.Year() & " - " & thetime.Hour() & ":" & thetime.Minute() & "." & thetime.Second()
         ' The body and table opening are written once per run: Button5_Click resets WriteErrorStyle.
         If WriteErrorStyle = 0 Then
-            ou.WriteLine("<body topmargin='0' leftmargin='0' rightmargin='0'><table style='font-family:segoe UI; font-size: 8pt;' cellpadding='0' cellspacing='0'>")
-            ou.WriteLine("<tr><td width=150>&nbsp;</td><td width=200>&nbsp;</td><td>&nbsp;</td></tr>")
+            logWriter.WriteLine("<body topmargin='0' leftmargin='0' rightmargin='0'><table style='font-family:segoe UI; font-size: 8pt;' cellpadding='0' cellspacing='0'>")
+            logWriter.WriteLine("<tr><td width=150>&nbsp;</td><td width=200>&nbsp;</td><td>&nbsp;</td></tr>")
             WriteErrorStyle = 1
         End If
-        ou.WriteLine("<tr><td>" & finaltime & "</td><td>" & Reason & "</td><td>" & filename & "</td></tr>")
+        logWriter.WriteLine("<tr><td>" & finaltime & "</td><td>" & Reason & "</td><td>" & filename & "</td></tr>")
 
-        ou.Close()
+        logWriter.Close()
         If System.IO.File.Exists(errorlog) Then PictureBox22.Visible = True : ErrorLog_ButtonClear.Visible = True
         Me.Refresh()
     End Sub

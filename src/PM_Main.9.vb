@@ -293,7 +293,7 @@ Partial Public Class PM_Main
 
 #Region "PictureBoxes 2,1 Settings Form"
 
-    Private Sub M_Main_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub PM_Main_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -301,7 +301,7 @@ Partial Public Class PM_Main
     ''' MyX/MyY hold the press point relative to the form. Only the form's own surface raises these
     ''' events, so dragging starts only from areas not covered by child controls.
     ''' </summary>
-    Private Sub M_Main_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+    Private Sub PM_Main_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         isMouseDown = 1
         MyX = e.X
         MyY = e.Y
@@ -312,7 +312,7 @@ Partial Public Class PM_Main
     ''' Subtracting the press offset keeps the grabbed point under the cursor: pressed at (10,5)
     ''' with the cursor at screen (300,200), the form moves to (290,195).
     ''' </summary>
-    Private Sub M_Main_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+    Private Sub PM_Main_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
         If isMouseDown = 1 Then
             Dim myPoint As New Point(e.X, e.Y)
             Dim NewPoint As Point = Me.PointToScreen(myPoint)
@@ -321,7 +321,7 @@ Partial Public Class PM_Main
         End If
     End Sub
 
-    Private Sub M_Main_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
+    Private Sub PM_Main_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
         isMouseDown = 0
         Me.Cursor = Cursors.Default
     End Sub
@@ -359,43 +359,43 @@ Partial Public Class PM_Main
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button1_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab1.MouseMove
+    Private Sub ButtonTab1_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab1.MouseMove
         Me.Cursor = Cursors.Hand
     End Sub
 
-    Private Sub Button1_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab1.MouseLeave
+    Private Sub ButtonTab1_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab1.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button2_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab2.MouseMove
+    Private Sub ButtonTab2_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab2.MouseMove
         Me.Cursor = Cursors.Hand
     End Sub
 
-    Private Sub Button2_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab2.MouseLeave
+    Private Sub ButtonTab2_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab2.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button3_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab3.MouseMove
+    Private Sub ButtonTab3_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab3.MouseMove
         Me.Cursor = Cursors.Hand
     End Sub
 
-    Private Sub Button3_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab3.MouseLeave
+    Private Sub ButtonTab3_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab3.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button4_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab4.MouseMove
+    Private Sub ButtonTab4_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab4.MouseMove
         Me.Cursor = Cursors.Hand
     End Sub
 
-    Private Sub Button4_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab4.MouseLeave
+    Private Sub ButtonTab4_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab4.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button5_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab5.MouseMove
+    Private Sub ButtonTab5_MouseMove(sender As Object, e As EventArgs) Handles ButtonTab5.MouseMove
         Me.Cursor = Cursors.Hand
     End Sub
 
-    Private Sub Button5_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab5.MouseLeave
+    Private Sub ButtonTab5_MouseLeave(sender As Object, e As EventArgs) Handles ButtonTab5.MouseLeave
         Me.Cursor = Cursors.Default
     End Sub
 

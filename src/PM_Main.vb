@@ -315,14 +315,14 @@ Partial Public Class PM_Main
     'Checks to see if the Error logging tab has been created if required
     public IsErrorTabCreated As Boolean
 
-    ' Command line options
-    Public pid, P1, P3, P5, P7, P8, P9, P10, P11 As String
+    ' The chosen resize profile's id and values, read by GetProfileXML_Values
+    Public pid, ProfileResizeNo, ProfileWidth, ProfileHeight, ProfileResizeByPixelsWidth, ProfileResizeByPixelsHeight, ProfileResizeByPercentage, ProfileResizeByPixels, P11 As String
     ''' <summary>
-    ''' These three are Boolean while the other P fields are String. An absent option and an option
+    ''' These three are Boolean while the other profile fields are String. An absent value and a value
     ''' given as off therefore both read False here, whereas the String ones stay Nothing when not
     ''' given.
     ''' </summary>
-    Public P2, P4, P6 As Boolean
+    Public ProfileWidthEnabled, ProfileHeightEnabled, ProfilePercentageEnabled As Boolean
 
     ' to record the values of the profile combobox when newprofileeditor button has been accessed
 
