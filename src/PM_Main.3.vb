@@ -130,8 +130,7 @@ Restart:
             ' If a single command line parameter is passed then set directory to process
             If InStr(UCase(the_data), "/DIRECTORY=") <> 0 Then
 
-                Dim ReDirectory As String = the_data
-                cmdline_PathIn = Replace(ReDirectory, "/DIRECTORY=", "", Compare:=CompareMethod.Text).Trim()
+                cmdline_PathIn = Replace(the_data, "/DIRECTORY=", "", Compare:=CompareMethod.Text).Trim()
                 TextBox1.Text = Path.GetFullPath(cmdline_PathIn)
                 ' /DIRECTORY= only prefills the folder. Resetting to 0 lets the window open as a
                 ' normal interactive session.
@@ -161,52 +160,50 @@ Restart:
                         ' Find IN file(s)
                         If InStr(UCase(arg), "/IN=") <> 0 Then
 
-                            Dim input_img As String = arg
-                            cmdline_PathIn = Replace(input_img, "/IN=", "", Compare:=CompareMethod.Text)
+                            cmdline_PathIn = Replace(arg, "/IN=", "", Compare:=CompareMethod.Text)
                             TextBox1.Text = cmdline_PathIn
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/DEBUG") <> 0 Then 'debug command run debug alone, trim others from log
 
                             RunDebug = True
-                            ' Every other option sets DebugOnly back to 0, so debug-only mode
+                            ' Every other option sets DebugOnly back to False, so debug-only mode
                             ' holds only when no option follows /DEBUG.
                             DebugOnly = True
 
                         ElseIf InStr(UCase(arg), "/SURPRESSMSGS") <> 0 Then
 
                             cmdline_SupressMsgs = True
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/OUT=") <> 0 Then
 
-                            Dim out_img As String = arg
-                            cmdline_PathOut = Replace(out_img, "/OUT=", "", Compare:=CompareMethod.Text)
+                            cmdline_PathOut = Replace(arg, "/OUT=", "", Compare:=CompareMethod.Text)
                             TextBox2.Text = cmdline_PathOut
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/OW") <> 0 Then
 
                             ' The whole argument is stored, and later only an exact "/OW" checks
                             ' the box. The same holds for "/I" and "/V" below.
                             cmdline_Overwrite = arg
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/I") <> 0 Then
 
                             ' /IN= is tested earlier in this chain, so this branch only catches
                             ' other arguments that contain "/I".
                             cmdline_IncSubDirs = arg
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/V") <> 0 Then
 
                             cmdline_ImgPreview = arg
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/PX:") <> 0 Then
 
-                            DebugOnly = 0
+                            DebugOnly = False
                             ' Get the items if the /Px is set
                             Dim px_sizes As String = Replace(arg, "/PX:", "", Compare:=CompareMethod.Text)
                             ' Extract each parameter ie. w and h
@@ -230,7 +227,7 @@ Restart:
                         ElseIf InStr(UCase(arg), "/FS=") <> 0 Then
 
                             cmdline_ExImgFS = Replace(arg, "/FS=", "", Compare:=CompareMethod.Text)
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/DT=") <> 0 Then 'Check time format
 
@@ -251,16 +248,16 @@ Restart:
                             ' whatever the current culture's date order.
                             'datetime
                             cmdline_ExDateTime = New Date(ex_argu(2), ex_argu(1), ex_argu(0), ex_argu(3), ex_argu(4), ex_argu(5))
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/C=") <> 0 Then 'check for a req to batch convert image
 
                             cmdline_ConvertAllTo = Replace(arg, "/C=", "", Compare:=CompareMethod.Text)
-                            DebugOnly = 0
+                            DebugOnly = False
 
                         ElseIf InStr(UCase(arg), "/CONVERT:") <> 0 Then
 
-                            DebugOnly = 0
+                            DebugOnly = False
                             Dim convertArg As String = arg
 
                             ' Check for single entry such as /CONVERT:P=0 etc.
@@ -343,7 +340,7 @@ ReloadCymeVel:
         ' Item height follows the image size so that each flag fits its row. MaxDropDownItems
         ' lists every language without scrolling.
         ComboBox4.ItemHeight = ImageList1.ImageSize.Height
-        ComboBox4.Width = CInt(ImageList1.ImageSize.Width + 150)
+        ComboBox4.Width = ImageList1.ImageSize.Width + 150
         ComboBox4.MaxDropDownItems = ImageList1.Images.Count
 
         'Some vars for processing
@@ -687,7 +684,7 @@ ShowMainForm:
     Private Sub ClockWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles ClockWorker.ProgressChanged
         ' The worker was started from the UI thread, so this handler runs there and may set labels
         ' directly. The progress value carries seconds, not a percentage.
-        secs = CInt(e.ProgressPercentage)
+        secs = e.ProgressPercentage
 
 
         ' A value of 7 shows as "07".

@@ -649,9 +649,9 @@ NextFile:
     End Sub
     Private Sub ComboBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ComboBox1.KeyPress
         ' And binds tighter than Or, so this rejects any key that is not a digit, backspace
-        ' (Chr(8)) or '.', and also rejects '.' when the text already holds one. At most one
+        ' (Keys.Back) or '.', and also rejects '.' when the text already holds one. At most one
         ' decimal point can be typed.
-        If Not Char.IsDigit(e.KeyChar) And e.KeyChar <> Chr(8) And e.KeyChar <> "." Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then
+        If Not Char.IsDigit(e.KeyChar) And e.KeyChar <> ChrW(Keys.Back) And e.KeyChar <> "." Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then
             e.Handled = True
         End If
     End Sub

@@ -296,8 +296,7 @@ Partial Public Class PM_Main
         CustomDS_names.Clear()
 
         Dim PrPath_names As String = System.Windows.Forms.Application.StartupPath & "\Profiles\PM_Profiles_" & My.Settings.LangToUse & ".xml"
-        Dim xmltz_names As XmlReaderSettings = New XmlReaderSettings()
-        Dim xmlrdr_names As XmlReader = XmlReader.Create(PrPath_names, xmltz_names)
+        Dim xmlrdr_names As XmlReader = XmlReader.Create(PrPath_names, New XmlReaderSettings())
 
         ds_names.ReadXml(xmlrdr_names)
 
@@ -309,8 +308,7 @@ Partial Public Class PM_Main
         ' match.
         defaultview_names.Sort = "Profile_ID"
 
-        Dim count24 As Integer = defaultview_names.Table.Rows.Count
-        For q As Integer = 0 To count24 - 1
+        For q As Integer = 0 To defaultview_names.Table.Rows.Count - 1
             ' A String compared with = Nothing is also true for "", so empty or missing names get
             ' the placeholder. Adding the placeholder keeps item indexes in step with the rows.
             If defaultview_names.Item(q).Item("Name").ToString = Nothing Then
@@ -333,8 +331,7 @@ Partial Public Class PM_Main
         Dim defaultview_CustomDS_names As DataView
         defaultview_CustomDS_names = New DataView(CustomDS_names.Tables(0))
         defaultview_CustomDS_names.Sort = "Name"
-        Dim count26 As Integer = defaultview_CustomDS_names.Table.Rows.Count
-        For s As Integer = 0 To count26 - 1
+        For s As Integer = 0 To defaultview_CustomDS_names.Table.Rows.Count - 1
             If defaultview_CustomDS_names.Item(s).Item("Name").ToString = Nothing Then
                 ComboBox3.Items.Add("Error: No Profile Name")
             Else
@@ -424,8 +421,7 @@ Partial Public Class PM_Main
                 pid = "01"
             End If
             Dim PrPath_values As String = System.Windows.Forms.Application.StartupPath & "\Profiles\PM_Profiles_" & My.Settings.LangToUse & ".xml"
-            Dim xmltz_values As XmlReaderSettings = New XmlReaderSettings()
-            Dim xmlrdr_values As XmlReader = XmlReader.Create(PrPath_values, xmltz_values)
+            Dim xmlrdr_values As XmlReader = XmlReader.Create(PrPath_values, New XmlReaderSettings())
             ds_values.ReadXml(xmlrdr_values)
             Dim defaultview_values As DataView
             defaultview_values = New DataView(ds_values.Tables(0))
@@ -629,7 +625,7 @@ Partial Public Class PM_Main
 
             Select Case Err.LastDllError
 
-                Case 3 '// Path not found
+                Case ERROR_PATH_NOT_FOUND
                     '// Split the path into its components
                     aryPath = Split(sPath, "\")
 
@@ -648,7 +644,7 @@ Partial Public Class PM_Main
 
                         If lRet = 0 Then
                             Select Case Err.LastDllError
-                                Case 183 ' already exists
+                                Case ERROR_ALREADY_EXISTS
                                 Case Else
                             End Select
                         End If

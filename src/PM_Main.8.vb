@@ -26,9 +26,9 @@ Partial Public Class PM_Main
                 Dim dl As New StreamWriter(debuglog, True) : dl.WriteLine("\\?\" & sRoot & "*" & sExt) : dl.WriteLine("<br>") : dl.Close()
             End If
         End If
-        ' -1 is INVALID_HANDLE_VALUE, returned when nothing matches or the folder cannot be read;
+        ' INVALID_HANDLE_VALUE is returned when nothing matches or the folder cannot be read;
         ' the folder then adds nothing.
-        If hFile <> -1 Then
+        If hFile <> INVALID_HANDLE_VALUE Then
             Do
                 If (WFD.dwFileAttributes And FileAttributes.Directory) <> 0 Then
                     ' Directories whose first character code equals vbDot are never descended
@@ -96,8 +96,8 @@ Partial Public Class PM_Main
         ' The trailing backslash is removed so that FindFirstFile reports the folder's own entry.
         sFolder = UnQualifyPath(sFolder)
         hFile = FindFirstFile(sFolder, WFD)
-        APIFolderExists = ((hFile <> -1) And (WFD.dwFileAttributes And FILE_ATTRIBUTE_DIRECTORY))
-        If hFile <> -1 Then FindClose(hFile)
+        APIFolderExists = ((hFile <> INVALID_HANDLE_VALUE) And (WFD.dwFileAttributes And FILE_ATTRIBUTE_DIRECTORY))
+        If hFile <> INVALID_HANDLE_VALUE Then FindClose(hFile)
     End Function
 
     Private Function UnQualifyPath(ByVal sFolder As String) As String
@@ -403,9 +403,9 @@ Partial Public Class PM_Main
                 encodedStream.Position = 0
                 Dim tiffDib As FreeImageAPI.FIBITMAP = FreeImageAPI.FreeImage.LoadFromStream(encodedStream)
                 If SimulationMode = 0 Then
-                    If LCase(My.Settings.TIF_Enc_Comp) = 0 Then
+                    If My.Settings.TIF_Enc_Comp = 0 Then
                         FreeImageAPI.FreeImage.Save(FIF_TIFF, tiffDib, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_NONE)
-                    ElseIf LCase(My.Settings.TIF_Enc_Comp) = 1 Then
+                    ElseIf My.Settings.TIF_Enc_Comp = 1 Then
                         FreeImageAPI.FreeImage.Save(FIF_TIFF, tiffDib, filename, FreeImageAPI.FREE_IMAGE_SAVE_FLAGS.TIFF_LZW)
                     End If
                     FileListToNewPathArrayBuilder(filename)

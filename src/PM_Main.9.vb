@@ -127,9 +127,9 @@ Partial Public Class PM_Main
         Public nFileSizeLow As UInt32
         Public dwReserved0 As UInt32
         Public dwReserved1 As UInt32
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> _
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=MAX_PATH)> _
         Public cFileName As String
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=14)> _
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=MAX_ALTERNATE)> _
         Public cAlternate As String
     End Structure
 
@@ -527,7 +527,7 @@ Partial Public Class PM_Main
     ''' </summary>
     Private Sub TextBox1_DragDrop(sender As Object, e As DragEventArgs) Handles TextBox1.DragDrop
         Dim Filelist As String()
-        Filelist = CType(e.Data.GetData("FileDrop", False), String())
+        Filelist = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         TextBox1.Text = Filelist(0)
         TextBox1_KeyUp(sender, Nothing)
     End Sub
@@ -575,7 +575,7 @@ Partial Public Class PM_Main
     ''' </summary>
     Private Sub TextBox2_DragDrop(sender As Object, e As DragEventArgs) Handles TextBox2.DragDrop
         Dim Filelist As String()
-        Filelist = CType(e.Data.GetData("FileDrop", False), String())
+        Filelist = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         TextBox2.Text = Filelist(0)
         DisplayQCM_Button()
 
@@ -600,27 +600,27 @@ Partial Public Class PM_Main
     ''' </summary>
     Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress
         ' Allow only digits and one dot.
-        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = Chr(8)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
+        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = ChrW(Keys.Back)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
     End Sub
 
     Private Sub TextBox4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox4.KeyPress
         ' Allow only digits and one dot.
-        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = Chr(8)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
+        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = ChrW(Keys.Back)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
     End Sub
 
     Private Sub TextBox5_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox5.KeyPress
         ' Allow only digits and one dot.
-        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = Chr(8)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
+        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = ChrW(Keys.Back)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
     End Sub
 
     Private Sub TextBox6_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox6.KeyPress
         ' Allow only digits and one dot.
-        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = Chr(8)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
+        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = ChrW(Keys.Back)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
     End Sub
 
     Private Sub TextBox10_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox10.KeyPress
         ' Allow only digits and one dot.
-        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = Chr(8)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
+        If Not (Char.IsDigit(e.KeyChar)) And Not (e.KeyChar = ChrW(Keys.Back)) And Not (e.KeyChar = ".") Or InStr(sender.text, ".") > 0 And e.KeyChar = "." Then e.Handled = True
     End Sub
 
 #End Region
