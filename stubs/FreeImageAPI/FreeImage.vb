@@ -1,5 +1,5 @@
 ' Stand-in for the FreeImage .NET wrapper (FreeImageAPI / FreeImageNET.dll).
-' It holds only the few members CymeVel calls (PM_Main.8.vb ToFile, QuickConvert.vb
+' It holds only the few members CymeVel calls (PM_Main.ImageFiles.vb ToFile, QuickConvert.vb
 ' ConvertImages) and hands the work to Debian's native libfreeimage (libfreeimage.so.3)
 ' through DllImport. Written from the callers; not the original wrapper's code.
 Imports System.Drawing

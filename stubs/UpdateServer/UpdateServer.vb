@@ -1,5 +1,5 @@
 ' Stand-in for the CymeVel update server http://updates.example/ (VerTxtFile / UpdateTxtFile in
-' src/PM_Main.2.vb, used by src/PM_Main.4.vb UpdateForm_Button1_Click and BackgroundWorker1_DoWork).
+' src/PM_Main.Fields.vb, used by src/PM_Main.MenuButtons.vb UpdateForm_Button1_Click and BackgroundWorker1_DoWork).
 '
 ' Usage:  mono UpdateServer.exe [port]      (port defaults to 8931; 0 picks a free port)
 '

@@ -1,5 +1,5 @@
 ' Stand-in for the CymeVel installer (CymeVel_Setup.exe), downloaded and started by the Updates tab
-' (src/PM_Main.4.vb BackgroundWorker1_DoWork, src/PM_Main.9.vb InstallUpdate).
+' (src/PM_Main.MenuButtons.vb BackgroundWorker1_DoWork, src/PM_Main.Helpers.vb InstallUpdate).
 ' It installs nothing. It only records that it ran: it appends one line
 '   <local time yyyy-MM-dd HH:mm:ss.fff> CymeVel_Setup ran from <its path> args=[<arg1> <arg2> ...]
 ' to CymeVel_Setup.log in the system temp folder (Path.GetTempPath()), prints the same line and exits 0.
