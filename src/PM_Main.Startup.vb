@@ -258,21 +258,20 @@ Restart:
                         ElseIf InStr(UCase(arg), "/CONVERT:") <> 0 Then
 
                             DebugOnly = False
-                            Dim convertArg As String = arg
 
                             ' Check for single entry such as /CONVERT:P=0 etc.
-                            If InStr(UCase(convertArg), "/CONVERT:P=") <> 0 Then
+                            If InStr(UCase(arg), "/CONVERT:P=") <> 0 Then
 
-                                Dim prof_single As String = Replace(convertArg, "/CONVERT:P=", "", Compare:=CompareMethod.Text)
+                                Dim prof_single As String = Replace(arg, "/CONVERT:P=", "", Compare:=CompareMethod.Text)
                                 ' P is 1-based. "/CONVERT:P=3" gives 3, which selects ComboBox1
                                 ' index 2 later.
                                 cmdline_Profile_P = CInt(prof_single)
 
                                 ' or Check for the two entries such as /CONVERT:W=0@H=0 etc.
-                            ElseIf (InStr(UCase(convertArg), "/CONVERT:W=") Or InStr(UCase(convertArg), "/CONVERT:H=")) <> 0 Then
+                            ElseIf (InStr(UCase(arg), "/CONVERT:W=") Or InStr(UCase(arg), "/CONVERT:H=")) <> 0 Then
 
                                 ' Get the items
-                                Dim sizes As String = Replace(convertArg, "/CONVERT:", "", Compare:=CompareMethod.Text)
+                                Dim sizes As String = Replace(arg, "/CONVERT:", "", Compare:=CompareMethod.Text)
                                 ' Extract each parameter ie. w and h
                                 Dim size_argu() As String = sizes.Split("@")
 
@@ -289,17 +288,17 @@ Restart:
                                     cmdline_Profile_H = Replace(size_argu(1), "H=", "", Compare:=CompareMethod.Text)
                                 End If
 
-                            ElseIf InStr(UCase(convertArg), "/CONVERT:MW=") <> 0 Then ' check for map width entry
+                            ElseIf InStr(UCase(arg), "/CONVERT:MW=") <> 0 Then ' check for map width entry
 
-                                Dim prof_single As String = Replace(convertArg, "/CONVERT:MW=", "", Compare:=CompareMethod.Text)
+                                Dim prof_single As String = Replace(arg, "/CONVERT:MW=", "", Compare:=CompareMethod.Text)
                                 cmdline_Profile_MW = CInt(prof_single)
 
-                            ElseIf InStr(UCase(convertArg), "/CONVERT:MH=") <> 0 Then ' check for map height entry
+                            ElseIf InStr(UCase(arg), "/CONVERT:MH=") <> 0 Then ' check for map height entry
 
-                                Dim prof_single As String = Replace(convertArg, "/CONVERT:MH=", "", Compare:=CompareMethod.Text)
+                                Dim prof_single As String = Replace(arg, "/CONVERT:MH=", "", Compare:=CompareMethod.Text)
                                 cmdline_Profile_MH = CInt(prof_single)
 
-                            ElseIf InStr(UCase(convertArg), "/CONVERT:NO") <> 0 Then ' check for no resize
+                            ElseIf InStr(UCase(arg), "/CONVERT:NO") <> 0 Then ' check for no resize
 
                                 cmdline_Profile_No = True
 
